@@ -26,9 +26,10 @@ Public Class NewArchiveLocation
         On Error Resume Next
 
         ' The checkbox handlers allow at most one choice. If none is checked, no branch runs, but
-        ' the new location is still saved.
+        ' the new location is still saved. Cancel keeps the current location.
         If chkCancel.Checked Then
             Me.Close()
+            Exit Sub
 
         ElseIf chkDelete.Checked Then
             ' This removes the whole old folder, not just its zip files. Cancelling the system

@@ -254,7 +254,7 @@ L0:     Select Case Err.Number
 
         If has_files Then
             AppendTextBox(txtProgress, vbCrLf & "Archiving existing Production files...")
-            ZipFile.CreateFromDirectory(SelectedStagingFolder, zipPath)
+            ZipFile.CreateFromDirectory(OutputDir, zipPath)
             AppendTextBox(txtProgress, vbCrLf & "Production files successfully archived.")
 
             ' This removes files at every depth but leaves the folder tree in place.

@@ -45,10 +45,11 @@ Public Class frmPublishing
         PublishedFileCount = 0
         lblFilesToPublish.Text = Directory.GetFiles(selectedPath, "*.*", SearchOption.AllDirectories).Count
         BackgroundWorker1.RunWorkerAsync()
+        Exit Sub
 
-' A normal run also reaches this label, with Err.Number 0. Codes 0 and 20 resume at the following
-' statement. Any other code is shown as "number: description" and the sub ends, so an error before
-' RunWorkerAsync means the worker never starts.
+' Codes 0 and 20 resume at the following statement. Any other code is shown as
+' "number: description" and the sub ends, so an error before RunWorkerAsync means the worker never
+' starts.
 err_Load:
         Select Case Err.Number
             Case 0, 20
@@ -101,7 +102,7 @@ err_Load:
 
         If CleanOutputSelected = True Then
             SetLabelText_ThreadSafe(lblProgress, "Cleaning the output folder...")
-            DeleteFilesFromFolder(selectedPath & "\*.*")
+            DeleteFilesFromFolder(selectedPath)
             BackgroundWorker1.ReportProgress(70)
         End If
 
@@ -150,7 +151,7 @@ err_BackgroundWorker1_DoWork:
                     ' Yes deletes the output files and jumps back to the copy step, skipping
                     ' archiving and cleaning. No ends the worker with nothing copied.
                     If zipResponse = vbYes Then
-                        DeleteFilesFromFolder(selectedPath & "\*.*")
+                        DeleteFilesFromFolder(selectedPath)
                         GoTo publish_new_content
                     ElseIf zipResponse = vbNo Then
                         Exit Sub
@@ -172,7 +173,7 @@ err_BackgroundWorker1_DoWork:
         ' Invoke is synchronous, so the worker waits until the UI thread has appended the text.
         If Me.txtDetails.InvokeRequired Then
             Dim d As New SetTextCallback(AddressOf SetText)
-            Me.Invoke(d, New Object() {[text]})
+            Me.txtDetails.Invoke(d, New Object() {[text]})
         Else
             Me.txtDetails.AppendText([text])
         End If
@@ -230,7 +231,7 @@ err_BackgroundWorker1_DoWork:
     Private Sub SetLabelText_ThreadSafe(Label As Label, text As String)
         If Label.InvokeRequired Then
             Dim d As New SetLabelText_Delegate(AddressOf SetLabelText_ThreadSafe)
-            Me.Invoke(d, New Object() {Label, text})
+            Label.Invoke(d, New Object() {Label, text})
         Else
             Label.Text = text
         End If
