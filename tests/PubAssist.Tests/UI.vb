@@ -1,0 +1,106 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's forms in a test as the program runs them: on one STA thread with its own
+''' default form instances, answering the modal windows that they open.
+''' </summary>
+Friend Module UI
+
+    Friend ReadOnly AppData As String = Application.UserAppDataPath
+    Friend ReadOnly Documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+
+    ''' <summary>Runs body on a new STA thread and rethrows what it threw.</summary>
+    Sub Run(body As Action)
+        Dim failure As Exception = Nothing
+        Dim thread As New Thread(Sub()
+                                     Try
+                                         body()
+                                     Catch ex As Exception
+                                         failure = ex
+                                     Finally
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                             f.Dispose()
+                                         Next
+                                     End Try
+                                 End Sub)
+        thread.SetApartmentState(ApartmentState.STA)
+        thread.Start()
+        If Not thread.Join(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("The forms did not finish.")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Runs action; each modal window that opens meanwhile is handed to answer with its message,
+    ''' until answer returns a result other than None, which closes it. Returns the messages.
+    ''' </summary>
+    Function Answering(action As Action, answer As Func(Of Form, String, DialogResult)) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim answered As New HashSet(Of Form)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
+                                           Dim result = answer(f, MessageOf(f))
+                                           If result <> DialogResult.None Then
+                                               answered.Add(f)
+                                               messages.Add(MessageOf(f))
+                                               f.DialogResult = result
+                                           End If
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return messages
+    End Function
+
+    ''' <summary>Runs action, closing each message box with OK; returns their messages.</summary>
+    Function Messages(action As Action) As List(Of String)
+        Return Answering(action, Function(f, text) DialogResult.OK)
+    End Function
+
+    ''' <summary>The text of a message box, or the caption of another window.</summary>
+    Function MessageOf(f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
+    End Function
+
+    ''' <summary>Pumps messages until done is true or the time runs out.</summary>
+    Sub WaitUntil(done As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        While Not done() AndAlso DateTime.Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Assert.True(done(), "Timed out waiting.")
+    End Sub
+
+    ''' <summary>Writes profiles.xml with one profile per row of name, source, staging, production.</summary>
+    Sub WriteProfiles(ParamArray profiles As String()())
+        Directory.CreateDirectory(AppData)
+        Dim xml = New XElement("Profiles", From p In profiles Select New XElement("Profile",
+            New XElement("Name", p(0)), New XElement("Source", p(1)), New XElement("Staging", p(2)), New XElement("Production", p(3))))
+        xml.Save(Path.Combine(AppData, "profiles.xml"))
+    End Sub
+
+    ''' <summary>A new empty folder under the temporary folder.</summary>
+    Function NewFolder(name As String) As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "PubAssistTests", name & "_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>Shows the main form as the program does, with its default instance.</summary>
+    Function ShowMain() As PubAssist.frmPubAssist
+        Dim main = Global.PubAssist.My.MyProject.Forms.frmPubAssist
+        main.Show()
+        Return main
+    End Function
+End Module
