@@ -34,7 +34,8 @@ Friend Module UI
 
     ''' <summary>
     ''' Runs action; each modal window that opens meanwhile is handed to answer with its message,
-    ''' until answer returns a result other than None, which closes it. Returns the messages.
+    ''' until answer returns a result other than None, which closes it. Returns the messages of the
+    ''' message boxes.
     ''' </summary>
     Function Answering(action As Action, answer As Func(Of Form, String, DialogResult)) As List(Of String)
         Dim messages As New List(Of String)
@@ -42,12 +43,14 @@ Friend Module UI
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
-                                           Dim result = answer(f, MessageOf(f))
-                                           If result <> DialogResult.None Then
-                                               answered.Add(f)
-                                               messages.Add(MessageOf(f))
-                                               f.DialogResult = result
+                                       If f.Modal AndAlso f.Visible AndAlso answered.Add(f) Then
+                                           Dim text = MessageOf(f)
+                                           Dim result = answer(f, text)
+                                           If result = DialogResult.None Then
+                                               answered.Remove(f)
+                                           Else
+                                               If IsMessageBox(f) Then messages.Add(text)
+                                               If f.Visible Then f.DialogResult = result
                                            End If
                                        End If
                                    Next
@@ -61,9 +64,49 @@ Friend Module UI
         Return messages
     End Function
 
+    ''' <summary>
+    ''' An answer for a modal window of type T: once ready, act on it, then close it. Folder and
+    ''' file dialogs choose path; message boxes get yes (when asked) or OK.
+    ''' </summary>
+    Function WhenReady(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T), Optional path As String = "",
+                                     Optional yes As Boolean = True) As Func(Of Form, String, DialogResult)
+        Return Function(f, text)
+                   Dim form = TryCast(f, T)
+                   If form Is Nothing Then Return Choosing(path, yes)(f, text)
+                   If Not ready(form) Then Return DialogResult.None
+                   act(form)
+                   Return DialogResult.Cancel
+               End Function
+    End Function
+
+    ''' <summary>Folder and file dialogs choose path; message boxes get Yes or No, and OK.</summary>
+    Function Choosing(path As String, Optional yes As Boolean = True) As Func(Of Form, String, DialogResult)
+        Return Function(f, text)
+                   For Each field In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
+                       Dim dialog = field.GetValue(f)
+                       If TypeOf dialog Is FolderBrowserDialog Then CType(dialog, FolderBrowserDialog).SelectedPath = path
+                       If TypeOf dialog Is FileDialog Then
+                           ' Mono's file dialog reads its file name box when its Open button is clicked.
+                           Dim fields = dialog.GetType().BaseType
+                           CType(fields.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = path
+                           CType(fields.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                           Return DialogResult.None
+                       End If
+                   Next
+                   If IsMessageBox(f) AndAlso f.Controls.OfType(Of Button).Any(Function(b) b.Text.Contains("Yes")) Then
+                       Return If(yes, DialogResult.Yes, DialogResult.No)
+                   End If
+                   Return DialogResult.OK
+               End Function
+    End Function
+
+    Function IsMessageBox(f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
     ''' <summary>Runs action, closing each message box with OK; returns their messages.</summary>
     Function Messages(action As Action) As List(Of String)
-        Return Answering(action, Function(f, text) DialogResult.OK)
+        Return Answering(action, Choosing(""))
     End Function
 
     ''' <summary>The text of a message box, or the caption of another window.</summary>
@@ -102,5 +145,17 @@ Friend Module UI
         Dim main = Global.PubAssist.My.MyProject.Forms.frmPubAssist
         main.Show()
         Return main
+    End Function
+
+    ''' <summary>Selects a row of the profiles list as a click does: focused, then selected.</summary>
+    Sub SelectProfile(main As PubAssist.frmPubAssist, name As String)
+        Dim row = main.lstProfiles1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name)
+        row.Focused = True
+        row.Selected = True
+    End Sub
+
+    ''' <summary>The profile names in profiles.xml.</summary>
+    Function SavedProfiles() As List(Of String)
+        Return XDocument.Load(Path.Combine(AppData, "profiles.xml")).Descendants("Name").Select(Function(n) n.Value).ToList()
     End Function
 End Module
