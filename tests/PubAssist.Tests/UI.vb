@@ -12,23 +12,50 @@ Friend Module UI
     Friend ReadOnly AppData As String = Application.UserAppDataPath
     Friend ReadOnly Documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
-    ''' <summary>Runs body on a new STA thread and rethrows what it threw.</summary>
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly Thread As Thread = StartThread()
+
+    ''' <summary>
+    ''' One STA thread runs every test's forms: Mono's X11 driver keeps serving the clipboard through
+    ''' the thread that first opened a window.
+    ''' </summary>
+    Private Function StartThread() As Thread
+        Dim started As New Thread(Sub()
+                                      For Each job In Work.GetConsumingEnumerable()
+                                          job()
+                                      Next
+                                  End Sub)
+        started.IsBackground = True
+        started.SetApartmentState(ApartmentState.STA)
+        started.Start()
+        Return started
+    End Function
+
+    ''' <summary>
+    ''' Runs body on the forms' thread and rethrows what it threw; then closes every window and drops
+    ''' the program's default form instances, so that the next test starts afresh.
+    ''' </summary>
     Sub Run(body As Action)
         Dim failure As Exception = Nothing
-        Dim thread As New Thread(Sub()
-                                     Try
-                                         body()
-                                     Catch ex As Exception
-                                         failure = ex
-                                     Finally
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                             f.Dispose()
-                                         Next
-                                     End Try
-                                 End Sub)
-        thread.SetApartmentState(ApartmentState.STA)
-        thread.Start()
-        If Not thread.Join(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("The forms did not finish.")
+        Using finished As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                 f.Dispose()
+                             Next
+                             Dim forms = Global.PubAssist.My.MyProject.Forms
+                             For Each instance In forms.GetType().GetProperties().Where(Function(p) GetType(Form).IsAssignableFrom(p.PropertyType))
+                                 instance.SetValue(forms, Nothing)
+                             Next
+                             finished.Set()
+                         End Try
+                     End Sub)
+            If Not finished.Wait(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("The forms did not finish.")
+        End Using
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -39,7 +66,8 @@ Friend Module UI
     ''' </summary>
     Function Answering(action As Action, answer As Func(Of Form, String, DialogResult)) As List(Of String)
         Dim messages As New List(Of String)
-        Dim answered As New HashSet(Of Form)
+        ' Windows already open belong to an outer Answering.
+        Dim answered As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -66,7 +94,8 @@ Friend Module UI
 
     ''' <summary>
     ''' An answer for a modal window of type T: once ready, act on it, then close it. Folder and
-    ''' file dialogs choose path; message boxes get yes (when asked) or OK.
+    ''' file dialogs choose path; message boxes get yes (when asked) or OK. Mono runs no timer
+    ''' inside its own tick, so a window that act opens needs an Answering of its own.
     ''' </summary>
     Function WhenReady(Of T As Form)(ready As Func(Of T, Boolean), act As Action(Of T), Optional path As String = "",
                                      Optional yes As Boolean = True) As Func(Of Form, String, DialogResult)

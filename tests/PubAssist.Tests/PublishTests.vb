@@ -1,0 +1,129 @@
+Imports System.IO.Compression
+
+Public Class PublishTests
+
+    ''' <summary>A source of two files and a subfolder, and an output that holds an older file.</summary>
+    Private Shared Sub MakeSite(source As String, output As String)
+        File.WriteAllText(Path.Combine(source, "a.html"), "a")
+        File.WriteAllText(Path.Combine(source, "b.html"), "b")
+        Directory.CreateDirectory(Path.Combine(source, "sub"))
+        File.WriteAllText(Path.Combine(source, "sub", "c.html"), "c")
+        File.WriteAllText(Path.Combine(output, "old.html"), "old")
+    End Sub
+
+    Private Shared Function Tree(folder As String) As String()
+        Return Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(folder.Length + 1)).OrderBy(Function(f) f).ToArray()
+    End Function
+
+    Private Shared Function ArchiveEntries(profile As String) As String()
+        Dim zip = Directory.GetFiles(Path.Combine(UI.Documents, "PubAssist Archives"), profile & "_*.zip").Single()
+        Using archive = ZipFile.OpenRead(zip)
+            Return archive.Entries.Select(Function(e) e.FullName).ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub PublishToStagingArchivesCleansAndCopiesTheSource()
+        Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
+        MakeSite(source, staging)
+        UI.WriteProfiles({"StagingGuide", source, staging, production})
+        Dim published = "", expanded = 0, collapsed = 0, clipboard = ""
+        Dim messages As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "StagingGuide")
+                   main.chkStaging.Checked = True
+                   UI.Answering(Sub() main.btnPublish.PerformClick(),
+                       UI.WhenReady(Of PubAssist.frmPublishing)(
+                           Function(p) p.lblTimeToProcessResult.Text <> "",
+                           Sub(p)
+                               published = p.lblFilesPublishedResult.Text
+                               Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                               click.Invoke(p.lblDetails, {EventArgs.Empty})
+                               expanded = p.Height
+                               click.Invoke(p.lblDetails, {EventArgs.Empty})
+                               collapsed = p.Height
+                               messages = UI.Messages(Sub() p.btnCopyToClipboard.PerformClick())
+                               clipboard = Windows.Forms.Clipboard.GetText()
+                           End Sub))
+               End Sub)
+        Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(staging))
+        Assert.Equal({"old.html"}, ArchiveEntries("StagingGuide"))
+        Assert.Equal("3", published)
+        Assert.Equal({555, 380}, {expanded, collapsed})
+        Dim address = "https://documentation.example/Help/" & staging.Substring(3)
+        Assert.Equal(address, clipboard)
+        Assert.Equal("The following has been copied to the Clipboard:" & vbCrLf & address, Assert.Single(messages))
+    End Sub
+
+    <Fact>
+    Public Sub PublishToProductionArchivesAndReplacesTheProductionFolder()
+        Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
+        MakeSite(source, production)
+        UI.WriteProfiles({"ProductionGuide", source, staging, production})
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "ProductionGuide")
+                   main.chkProduction.Checked = True
+                   UI.Answering(Sub() main.btnPublish.PerformClick(),
+                                UI.WhenReady(Of PubAssist.frmPublishing)(Function(p) p.lblTimeToProcessResult.Text <> "", Sub(p) Return))
+               End Sub)
+        Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(production))
+        Assert.Empty(Tree(staging))
+        Assert.Equal({"old.html"}, ArchiveEntries("ProductionGuide"))
+    End Sub
+
+    <Fact>
+    Public Sub PublishRefusesAMissingSourceAndNoTarget()
+        Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging")
+        UI.WriteProfiles({"NoSource", source & "-missing", staging, staging}, {"NoTarget", source, staging, staging})
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "NoSource")
+                   main.chkStaging.Checked = True
+                   Dim messages = UI.Messages(Sub() main.btnPublish.PerformClick())
+                   Assert.StartsWith("The source folder cannot be located.", Assert.Single(messages))
+
+                   UI.SelectProfile(main, "NoTarget")
+                   main.chkStaging.Checked = False
+                   messages = UI.Messages(Sub() main.btnPublish.PerformClick())
+                   Assert.Equal("You must select to publish to Staging or Production.", Assert.Single(messages))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EmailHandsTheTeamMessageToOutlook()
+        UI.WriteProfiles({"MailGuide", "S:\Src\Mail", "S:\Stage\Mail", "P:\Prod\Mail"})
+        File.Delete(Path.Combine(UI.AppData, "teams.xml"))
+        Global.PubAssist.My.MySettings.Default.StagingUserName = "reviewer"
+        Global.PubAssist.My.MySettings.Default.StagingPassword = "s3cret"
+        Dim mail As New StringWriter
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "MailGuide")
+                   main.chkStaging.Checked = True
+                   Dim teams = Global.PubAssist.My.MyProject.Forms.TeamSelection
+                   teams.Show()
+                   teams.txtTeamName.Text = "Writers"
+                   teams.txtTeamEmail.Text = "writers@example.com"
+                   teams.btnAdd.PerformClick()
+                   teams.lvTeam.Items(0).Selected = True
+                   teams.comboHeaderType.SelectedIndex = 2
+                   Dim console = System.Console.Out
+                   System.Console.SetOut(mail)
+                   Try
+                       teams.btnOK.PerformClick()
+                   Finally
+                       System.Console.SetOut(console)
+                   End Try
+               End Sub)
+        Dim message = mail.ToString()
+        Assert.Contains("To: writers@example.com", message)
+        Assert.Contains("Subject: MailGuide Published", message)
+        Assert.Contains("RequestForReview.png", message)
+        Assert.Contains("sent to all Writers members", message)
+        Assert.Contains("<i>MailGuide</i> has been published to staging", message)
+        Assert.Contains("href='https://documentation.example/Help/Stage/Mail'", message)
+        Assert.Contains("<b>Username: </b>reviewer<br/><b>Password: </b>s3cret", message)
+    End Sub
+End Class
