@@ -28,12 +28,12 @@ Public Class PublishTests
         MakeSite(source, staging)
         UI.WriteProfiles({"StagingGuide", source, staging, production})
         Dim published = "", expanded = 0, collapsed = 0, clipboard = ""
-        Dim messages As List(Of String) = Nothing
+        Dim messages As List(Of String) = Nothing, publishing As List(Of String) = Nothing
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
                    UI.SelectProfile(main, "StagingGuide")
                    main.chkStaging.Checked = True
-                   UI.Answering(Sub() main.btnPublish.PerformClick(),
+                   publishing = UI.Answering(Sub() main.btnPublish.PerformClick(),
                        UI.WhenReady(Of PubAssist.frmPublishing)(
                            Function(p) p.lblTimeToProcessResult.Text <> "",
                            Sub(p)
@@ -49,6 +49,7 @@ Public Class PublishTests
                End Sub)
         Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(staging))
         Assert.Equal({"old.html"}, ArchiveEntries("StagingGuide"))
+        Assert.Empty(publishing)
         Assert.Equal("3", published)
         Assert.Equal({555, 380}, {expanded, collapsed})
         Dim address = "https://documentation.example/Help/" & staging.Substring(3)

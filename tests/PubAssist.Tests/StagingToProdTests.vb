@@ -1,0 +1,54 @@
+Imports System.IO.Compression
+
+Public Class StagingToProdTests
+
+    <Fact>
+    Public Sub StagingToProdArchivesProductionAndCopiesStagingIntoIt()
+        Dim staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
+        File.WriteAllText(Path.Combine(staging, "new.html"), "new")
+        Directory.CreateDirectory(Path.Combine(staging, "sub"))
+        File.WriteAllText(Path.Combine(staging, "sub", "page.html"), "page")
+        File.WriteAllText(Path.Combine(production, "old.html"), "old")
+        UI.WriteProfiles({"ToProd", "/unused", staging, production})
+        Dim progress = ""
+        Dim messages As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "ToProd")
+                   messages = UI.Answering(Sub() main.btnStagingToProd.PerformClick(),
+                                UI.WhenReady(Of PubAssist.StagingToProd)(Function(w) w.btnCancel.Text = "Close",
+                                                                         Sub(w)
+                                                                             progress = w.txtProgress.Text
+                                                                             w.btnCancel.PerformClick()
+                                                                         End Sub))
+               End Sub)
+        Dim files = Directory.GetFiles(production, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(production.Length + 1)).OrderBy(Function(f) f)
+        Assert.Equal({"new.html", "sub/page.html"}, files)
+        Dim zip = Directory.GetFiles(Path.Combine(UI.Documents, "PubAssist Archives"), "ToProd_*.zip").Single()
+        Using archive = ZipFile.OpenRead(zip)
+            Assert.Equal({"old.html"}, archive.Entries.Select(Function(e) e.FullName))
+        End Using
+        Assert.Contains(Path.Combine(production, "sub", "page.html"), progress)
+        Assert.Contains("Total number of files published: 2", progress)
+        Assert.Empty(messages)
+    End Sub
+
+    <Fact>
+    Public Sub StagingToProdRefusesMissingOrEmptyFolders()
+        Dim empty = UI.NewFolder("empty"), staging = UI.NewFolder("staging")
+        File.WriteAllText(Path.Combine(staging, "new.html"), "new")
+        UI.WriteProfiles({"NoStaging", "/unused", empty & "-missing", empty}, {"EmptyStaging", "/unused", empty, empty},
+                         {"NoProduction", "/unused", staging, staging & "-missing"})
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   For Each refusal In {"NoStaging|The Staging location for the selected profile does not exist.",
+                                        "EmptyStaging|There are no files located in the Staging location",
+                                        "NoProduction|The Production location for the selected profile does not exist."}
+                       UI.SelectProfile(main, refusal.Split("|"c)(0))
+                       Dim messages = UI.Messages(Sub() main.btnStagingToProd.PerformClick())
+                       Assert.StartsWith(refusal.Split("|"c)(1), Assert.Single(messages))
+                   Next
+               End Sub)
+        Assert.Equal({"new.html"}, Directory.GetFiles(staging).Select(Function(f) Path.GetFileName(f)))
+    End Sub
+End Class
