@@ -2,6 +2,7 @@ Imports System.Reflection
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("PubAssist.Tests.LastOrderer", "PubAssist.Tests")>
 
 ''' <summary>
 ''' Runs the program's forms in a test as the program runs them: on one STA thread with its own

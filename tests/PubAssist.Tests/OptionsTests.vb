@@ -1,0 +1,94 @@
+Public Class OptionsTests
+
+    Private Shared ReadOnly Settings As Global.PubAssist.My.MySettings = Global.PubAssist.My.MySettings.Default
+
+    ''' <summary>Opens Tools > Options from the main form and hands the open window to act.</summary>
+    Private Shared Function InOptions(act As Action(Of PubAssist.Options)) As List(Of String)
+        Dim messages As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   messages = UI.Answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
+                                           UI.WhenReady(Of PubAssist.Options)(Function(o) True, act))
+               End Sub)
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub AChoiceInOptionsChangesTheMainFormAtItsNextStart()
+        UI.WriteProfiles({"Alpha", "/a/src", "/a/stg", "/a/prod"})
+        Settings.StartupProfilesView = "Details"
+        Settings.AlwaysBackup = "False"
+        Try
+            InOptions(Sub(o)
+                          o.cboStartupView.SelectedItem = "List"
+                          o.chkAlwaysBackup.Checked = True
+                          o.btnOK.PerformClick()
+                      End Sub)
+            UI.Run(Sub()
+                       Dim main = UI.ShowMain()
+                       Assert.Equal(View.List, main.lstProfiles1.View)
+                       Assert.Equal("View Details", main.btn_ViewMode.Text)
+                       Assert.True(main.cbBackup.Checked)
+                   End Sub)
+        Finally
+            Settings.StartupProfilesView = "Details"
+            Settings.AlwaysBackup = "False"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChangingTheArchiveLocationCancelsOrMovesTheZips()
+        UI.WriteProfiles()
+        Dim current = UI.NewFolder("archives")
+        File.WriteAllText(Path.Combine(current, "Guide_1.zip"), "zip")
+        Dim defaultFolder = Path.Combine(UI.Documents, "PubAssist Archives")
+        If Directory.Exists(defaultFolder) Then Directory.Delete(defaultFolder, True)
+        Directory.CreateDirectory(defaultFolder)
+        Settings.UserZipLocation = current
+        Dim shown = ""
+        For Each choice In {"Cancel", "Move"}
+            InOptions(Sub(o)
+                          UI.Answering(Sub() o.btnDefaultArchiveLocation.PerformClick(),
+                                       UI.WhenReady(Of PubAssist.NewArchiveLocation)(Function(n) True,
+                                                                                     Sub(n)
+                                                                                         If choice = "Move" Then n.chkMove.Checked = True Else n.chkCancel.Checked = True
+                                                                                         n.Button1.PerformClick()
+                                                                                     End Sub))
+                          shown = o.txtArchiveLocation.Text
+                      End Sub)
+            If choice = "Cancel" Then
+                Assert.Equal(current, Settings.UserZipLocation)
+                Assert.True(File.Exists(Path.Combine(current, "Guide_1.zip")))
+            End If
+        Next
+        Assert.Equal(Settings.DefaultZipLocation, Settings.UserZipLocation)
+        Assert.Equal(Settings.DefaultZipLocation, shown)
+        Assert.True(File.Exists(Path.Combine(defaultFolder, "Guide_1.zip")))
+        Assert.Empty(Directory.GetFiles(current))
+    End Sub
+
+    <Fact>
+    Public Sub TeamManagementAddsTeamsThatTheEmailDialogLists()
+        UI.WriteProfiles()
+        File.Delete(Path.Combine(UI.AppData, "teams.xml"))
+        Dim refusal As List(Of String) = Nothing
+        InOptions(Sub(o)
+                      UI.Answering(Sub() o.btnTeamManagement.PerformClick(),
+                                   UI.WhenReady(Of PubAssist.TeamManagement)(Function(t) True,
+                                                                             Sub(t)
+                                                                                 refusal = UI.Messages(Sub() t.btnAdd.PerformClick())
+                                                                                 t.txtTeamName.Text = "Editors"
+                                                                                 t.txtTeamEmail.Text = "editors@example.com"
+                                                                                 t.btnAdd.PerformClick()
+                                                                             End Sub))
+                  End Sub)
+        Assert.Equal("You must enter a team name and team email address.", Assert.Single(refusal))
+        Dim saved = XDocument.Load(Path.Combine(UI.AppData, "teams.xml")).Descendants("Team").Select(Function(t) t.Element("Name").Value & " " & t.Element("Email").Value)
+        Assert.Equal({"Editors editors@example.com"}, saved)
+        UI.Run(Sub()
+                   Dim teams = Global.PubAssist.My.MyProject.Forms.TeamSelection
+                   teams.Show()
+                   Assert.Equal({"Editors"}, teams.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+               End Sub)
+    End Sub
+End Class
