@@ -37,34 +37,34 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
-    Public Sub ChangingTheArchiveLocationCancelsOrMovesTheZips()
+    Public Sub ChangingTheArchiveLocationCancelsDeletesOrMovesTheZips()
         UI.WriteProfiles()
-        Dim current = UI.NewFolder("archives")
-        File.WriteAllText(Path.Combine(current, "Guide_1.zip"), "zip")
-        Dim defaultFolder = Path.Combine(UI.Documents, "PubAssist Archives")
-        If Directory.Exists(defaultFolder) Then Directory.Delete(defaultFolder, True)
-        Directory.CreateDirectory(defaultFolder)
-        Settings.UserZipLocation = current
-        Dim shown = ""
-        For Each choice In {"Cancel", "Move"}
+        For Each choice In {"Cancel", "Delete", "Move"}
+            Dim current = UI.NewFolder("archives")
+            File.WriteAllText(Path.Combine(current, "Guide_1.zip"), "zip")
+            Dim defaultFolder = Path.Combine(UI.Documents, "PubAssist Archives")
+            If Directory.Exists(defaultFolder) Then Directory.Delete(defaultFolder, True)
+            Directory.CreateDirectory(defaultFolder)
+            Settings.UserZipLocation = current
+            Dim shown = ""
             InOptions(Sub(o)
                           UI.Answering(Sub() o.btnDefaultArchiveLocation.PerformClick(),
                                        UI.WhenReady(Of PubAssist.NewArchiveLocation)(Function(n) True,
                                                                                      Sub(n)
-                                                                                         If choice = "Move" Then n.chkMove.Checked = True Else n.chkCancel.Checked = True
+                                                                                         n.chkCancel.Checked = (choice = "Cancel")
+                                                                                         n.chkDelete.Checked = (choice = "Delete")
+                                                                                         n.chkMove.Checked = (choice = "Move")
                                                                                          n.Button1.PerformClick()
                                                                                      End Sub))
                           shown = o.txtArchiveLocation.Text
                       End Sub)
-            If choice = "Cancel" Then
-                Assert.Equal(current, Settings.UserZipLocation)
-                Assert.True(File.Exists(Path.Combine(current, "Guide_1.zip")))
-            End If
+            Dim expected = If(choice = "Cancel", current, Settings.DefaultZipLocation)
+            Assert.Equal(expected, Settings.UserZipLocation)
+            Assert.Equal(expected, shown)
+            Assert.Equal(choice = "Cancel", File.Exists(Path.Combine(current, "Guide_1.zip")))
+            Assert.Equal(choice <> "Delete", Directory.Exists(current))
+            Assert.Equal(choice = "Move", File.Exists(Path.Combine(defaultFolder, "Guide_1.zip")))
         Next
-        Assert.Equal(Settings.DefaultZipLocation, Settings.UserZipLocation)
-        Assert.Equal(Settings.DefaultZipLocation, shown)
-        Assert.True(File.Exists(Path.Combine(defaultFolder, "Guide_1.zip")))
-        Assert.Empty(Directory.GetFiles(current))
     End Sub
 
     <Fact>
@@ -90,5 +90,38 @@ Public Class OptionsTests
                    teams.Show()
                    Assert.Equal({"Editors"}, teams.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TeamManagementDeletesBacksUpAndRestoresTeams()
+        UI.WriteProfiles()
+        File.Delete(Path.Combine(UI.AppData, "teams.xml"))
+        Dim backup = UI.NewFolder("teams")
+        Dim afterDelete As String() = Nothing, afterDeleteAll As String() = Nothing, restored As String() = Nothing
+        Dim names = Function(t As PubAssist.TeamManagement) t.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+        InOptions(Sub(o)
+                      UI.Answering(Sub() o.btnTeamManagement.PerformClick(),
+                                   UI.WhenReady(Of PubAssist.TeamManagement)(Function(t) True,
+                                                                             Sub(t)
+                                                                                 For Each team In {"Alpha", "Beta", "Gamma"}
+                                                                                     t.txtTeamName.Text = team
+                                                                                     t.txtTeamEmail.Text = team.ToLower() & "@example.com"
+                                                                                     t.btnAdd.PerformClick()
+                                                                                 Next
+                                                                                 t.lvTeam.Items(1).Selected = True
+                                                                                 t.btnDeleteTeam.PerformClick()
+                                                                                 afterDelete = names(t)
+                                                                                 UI.Answering(Sub() t.BackupToolStripMenuItem.PerformClick(), UI.Choosing(backup))
+                                                                                 t.Button1.PerformClick()
+                                                                                 afterDeleteAll = names(t)
+                                                                                 UI.Answering(Sub() t.RestoreToolStripMenuItem.PerformClick(), UI.Choosing(Path.Combine(backup, "PubAssistEmailTeams.xml")))
+                                                                                 restored = names(t)
+                                                                             End Sub))
+                  End Sub)
+        Assert.Equal({"Alpha", "Gamma"}, afterDelete)
+        Assert.Empty(afterDeleteAll)
+        Assert.Equal({"Alpha", "Gamma"}, restored)
+        Dim saved = XDocument.Load(Path.Combine(UI.AppData, "teams.xml")).Descendants("Name").Select(Function(n) n.Value)
+        Assert.Equal({"Alpha", "Gamma"}, saved)
     End Sub
 End Class
