@@ -164,8 +164,8 @@ ErrorHandler:
     End Sub
 
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
-        ' The menu only hides the form, whereas Escape and Show in Explorer close it.
-        Me.Hide()
+        ' Closing ends the dialog; under Mono a hidden modal dialog would keep the main form disabled.
+        Me.Close()
     End Sub
 
     Private Sub ScreenHelpToolStripMenuItem_Click(sender As Object, e As EventArgs) _
