@@ -252,7 +252,7 @@ Public Class frmPubAssist
 
         If response = MsgBoxResult.Yes Then 'Yes selected
 
-            lstProfiles1.Clear()
+            lstProfiles1.Items.Clear()
             txtProfileName2.Text = ""
             txtProfileSource2.Text = ""
             txtProfileStagingLoc2.Text = ""

@@ -103,6 +103,15 @@ Public Class ProfileTests
                    UI.Answering(Sub() main.btnDeleteAllProfiles.PerformClick(), UI.Choosing("", yes:=True))
                    Assert.Empty(Rows(main))
                    Assert.Empty(UI.SavedProfiles())
+
+                   main.txtProfileName2.Text = "Gamma"
+                   main.txtProfileSource2.Text = "/g/src"
+                   main.txtProfileStagingLoc2.Text = "/g/stg"
+                   main.txtProfilePubLoc2.Text = "/g/prod"
+                   main.btnAddProfile1.PerformClick()
+                   Assert.Equal({"Profile", "Source Location", "Staging Location", "Production Location"},
+                                main.lstProfiles1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
+                   Assert.Equal({"Gamma"}, Rows(main))
                End Sub)
     End Sub
 
