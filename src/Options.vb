@@ -3,7 +3,7 @@ Public Class Options
     Public Sub New()
         InitializeComponent()
         ' Filled here rather than in Load: frmPublishing reads txtChrome from the default instance
-        ' without showing it.
+        ' without showing it, and OK hands a new path to that instance too.
         cboStartupView.SelectedItem = My.Settings.StartupProfilesView
         chkAlwaysBackup.Checked = (My.Settings.AlwaysBackup = "True")
         chkAlwaysShowDetails.Checked = My.Settings.AlwaysShowPublishingDetails
@@ -24,6 +24,7 @@ Public Class Options
         My.Settings.StagingUserName = txtStagingUserName.Text
         My.Settings.StagingPassword = txtStagingPassword.Text
         My.Settings.ChromeLocation = txtChrome.Text
+        My.Forms.Options.txtChrome.Text = txtChrome.Text
         My.Settings.Save()
         Me.Close()
     End Sub

@@ -536,6 +536,7 @@ ErrorHandler:
                 FinalProdURL = HelpServerPrefix + ProdLoc
                 FinalStagingURL = FinalStagingURL.Replace("\", "/")
                 FinalProdURL = FinalProdURL.Replace("\", "/")
+                SelectedURL = If(chkProduction.Checked, FinalProdURL, FinalStagingURL)
 
 
             End If

@@ -43,7 +43,7 @@ Public Class frmPublishing
         ' This must be set before the worker starts, because RunWorkerCompleted subtracts it.
         start_time = Now
         PublishedFileCount = 0
-        lblFilesToPublish.Text = Directory.GetFiles(selectedPath, "*.*", SearchOption.AllDirectories).Count
+        lblFilesToPublish.Text = Directory.GetFiles(sourcePath, "*.*", SearchOption.AllDirectories).Count
         BackgroundWorker1.RunWorkerAsync()
         Exit Sub
 

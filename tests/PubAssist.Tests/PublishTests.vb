@@ -27,7 +27,7 @@ Public Class PublishTests
         Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
         MakeSite(source, staging)
         UI.WriteProfiles({"StagingGuide", source, staging, production})
-        Dim published = "", expanded = 0, collapsed = 0, clipboard = ""
+        Dim toPublish = "", published = "", expanded = 0, collapsed = 0, clipboard = ""
         Dim messages As List(Of String) = Nothing, publishing As List(Of String) = Nothing
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
@@ -37,6 +37,7 @@ Public Class PublishTests
                        UI.WhenReady(Of PubAssist.frmPublishing)(
                            Function(p) p.lblTimeToProcessResult.Text <> "",
                            Sub(p)
+                               toPublish = p.lblFilesToPublish.Text
                                published = p.lblFilesPublishedResult.Text
                                Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                click.Invoke(p.lblDetails, {EventArgs.Empty})
@@ -50,28 +51,55 @@ Public Class PublishTests
         Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(staging))
         Assert.Equal({"old.html"}, ArchiveEntries("StagingGuide"))
         Assert.Empty(publishing)
-        Assert.Equal("3", published)
+        Assert.Equal({"3", "3"}, {toPublish, published})
         Assert.Equal({555, 380}, {expanded, collapsed})
         Dim address = "https://documentation.example/Help/" & staging.Substring(3)
         Assert.Equal(address, clipboard)
         Assert.Equal("The following has been copied to the Clipboard:" & vbCrLf & address, Assert.Single(messages))
     End Sub
 
+    ''' <summary>A script standing in for Chrome: it writes the address that it is given to name.out.</summary>
+    Private Shared Function ChromeScript(name As String) As String
+        Dim script = Path.Combine(UI.NewFolder("chrome"), name)
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" > ""$0.out""" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        Return script
+    End Function
+
+    ''' <summary>Publishes the selected profile, then runs Open in Chrome in the publishing window.</summary>
+    Private Shared Sub PublishAndOpenInChrome(main As PubAssist.frmPubAssist)
+        UI.Answering(Sub() main.btnPublish.PerformClick(),
+                     UI.WhenReady(Of PubAssist.frmPublishing)(Function(p) p.lblTimeToProcessResult.Text <> "",
+                                                               Sub(p) p.OpenInChromeToolStripMenuItem.PerformClick()))
+    End Sub
+
     <Fact>
     Public Sub PublishToProductionArchivesAndReplacesTheProductionFolder()
         Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
+        Dim earlier = UI.NewFolder("earlier")
         MakeSite(source, production)
-        UI.WriteProfiles({"ProductionGuide", source, staging, production})
+        UI.WriteProfiles({"EarlierGuide", source, staging, earlier}, {"ProductionGuide", source, staging, production})
+        Dim chrome1 = ChromeScript("chrome1"), chrome2 = ChromeScript("chrome2")
+        Global.PubAssist.My.MySettings.Default.ChromeLocation = chrome1
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
-                   UI.SelectProfile(main, "ProductionGuide")
+                   UI.SelectProfile(main, "EarlierGuide")
                    main.chkProduction.Checked = True
-                   UI.Answering(Sub() main.btnPublish.PerformClick(),
-                                UI.WhenReady(Of PubAssist.frmPublishing)(Function(p) p.lblTimeToProcessResult.Text <> "", Sub(p) Return))
+                   PublishAndOpenInChrome(main)
+                   UI.Answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
+                                UI.WhenReady(Of PubAssist.Options)(Function(o) True, Sub(o)
+                                                                                          o.txtChrome.Text = chrome2
+                                                                                          o.btnOK.PerformClick()
+                                                                                      End Sub))
+                   UI.SelectProfile(main, "ProductionGuide")
+                   PublishAndOpenInChrome(main)
+                   UI.WaitUntil(Function() File.Exists(chrome1 & ".out") AndAlso File.Exists(chrome2 & ".out"))
                End Sub)
         Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(production))
         Assert.Empty(Tree(staging))
         Assert.Equal({"old.html"}, ArchiveEntries("ProductionGuide"))
+        Assert.Equal("https://documentation.example/Help/" & earlier.Substring(3), File.ReadAllText(chrome1 & ".out").Trim())
+        Assert.Equal("https://documentation.example/Help/" & production.Substring(3), File.ReadAllText(chrome2 & ".out").Trim())
     End Sub
 
     <Fact>
