@@ -88,10 +88,8 @@ ErrorHandler:
 
         Me.Cursor = Cursors.WaitCursor
 
-        ' This path is built from My Documents and is not read from My.Settings.UserZipLocation,
-        ' which Load uses.
-        Dim strXMLZipFolder As String = IO.Path.Combine _
-            (Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "PubAssist Archives")
+        ' The folder that Load lists.
+        Dim strXMLZipFolder As String = My.Settings.UserZipLocation
 
         ' Subfolders are searched too, but the list and totals only read top-level files.
         ' OnlyErrorDialogs means there is no confirmation prompt before recycling.
@@ -144,9 +142,7 @@ ErrorHandler:
     End Sub
 
     Private Sub btnOpenArchiveLocation_Click(sender As Object, e As EventArgs) Handles btnOpenArchiveLocation.Click
-        ' Opens the fixed My Documents folder, not the configured UserZipLocation.
-        System.Diagnostics.Process.Start(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) &
-                                         "\PubAssist Archives\")
+        System.Diagnostics.Process.Start(My.Settings.UserZipLocation)
         Me.Close()
 
     End Sub

@@ -54,6 +54,8 @@ Public Class Options
         Dim changeLocation As New NewArchiveLocation
         changeLocation.ShowDialog()
         txtArchiveLocation.Text = My.Settings.UserZipLocation
+        ' A profile selected before the change archives to the new location too.
+        If zipPath <> "" Then zipPath = My.Settings.UserZipLocation & zipPath.Substring(zipPath.LastIndexOf("\"))
     End Sub
 
     Private Sub btnTeamManagement_Click(sender As Object, e As EventArgs) Handles btnTeamManagement.Click

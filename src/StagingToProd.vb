@@ -73,11 +73,8 @@ Public Class StagingToProd
         Me.Icon = My.Resources.PubAssist
         PictureBox1.Visible = True
 
-        'defaults the archive location to the user's documents folder
-        Dim sDir As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        Dim outputFileName As String = Path.Combine(sDir, "PubAssist Archives")
-        ' Every load overwrites any saved archive location with Documents\PubAssist Archives.
-        My.Settings.ZipArchiveLocation = outputFileName
+        'archives go to the location chosen in Options
+        My.Settings.ZipArchiveLocation = My.Settings.UserZipLocation
 
         txtProgress.Text = "Copying files from:  " & frmPubAssist.StagingLocation & vbCrLf & _
                            "Copying files to:       " & frmPubAssist.ProdLocation

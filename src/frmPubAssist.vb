@@ -563,8 +563,8 @@ ErrorHandler:
         My.Settings.DefaultArchivesFileLocation = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)
         My.Settings.DefaultEmailsFileLocation = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)
         My.Settings.DefaultZipLocation = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments) & "\PubAssist Archives"
-        My.Settings.ZipArchiveLocation = My.Settings.DefaultZipLocation
         If My.Settings.UserZipLocation = "" Then My.Settings.UserZipLocation = My.Settings.DefaultZipLocation
+        My.Settings.ZipArchiveLocation = My.Settings.UserZipLocation
 
         Me.Icon = My.Resources.PubAssist
 

@@ -26,10 +26,8 @@ Public Class frmPublishing
         btnOpenInExplorer.Enabled = False
         btnEmail.Enabled = False
 
-        Dim Path As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        Dim ArchiveFolder As String = System.IO.Path.Combine(Path, "PubAssist Archives")
-        ' This replaces any stored archive location with the Documents folder path on every load.
-        My.Settings.ZipArchiveLocation = ArchiveFolder
+        ' Archives go to the location chosen in Options.
+        My.Settings.ZipArchiveLocation = My.Settings.UserZipLocation
 
         If My.Settings.AlwaysShowPublishingDetails = True Then
             picArrow.Image = My.Resources.arrow_expanded

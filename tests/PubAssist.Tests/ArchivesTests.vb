@@ -42,20 +42,29 @@ Public Class ArchivesTests
 
     <Fact>
     Public Sub SendAllToRecycleBinEmptiesTheArchivesAndTheList()
-        Dim folder = TwoArchives()
-        Dim remaining As String() = Nothing, count = ""
+        Dim defaultFolder = TwoArchives()
+        Dim folder = UI.NewFolder("chosen")
+        For Each zip In Directory.GetFiles(defaultFolder)
+            File.Copy(zip, Path.Combine(folder, Path.GetFileName(zip)))
+        Next
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = folder
+        Dim listed As String() = Nothing, remaining As String() = Nothing, count = ""
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
                    UI.Answering(Sub() main.ViewArchivesToolStripMenuItem1.PerformClick(),
                                 UI.WhenReady(Of PubAssist.Archives)(Function(a) True,
                                                                     Sub(a)
+                                                                        listed = Rows(a.lvArchives)
                                                                         a.btnDeleteAllArchives.PerformClick()
                                                                         remaining = Rows(a.lvArchives)
                                                                         count = a.lblNumberOfFiles.Text
                                                                     End Sub))
                End Sub)
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = ""
+        Assert.Equal(2, listed.Length)
         Assert.Empty(remaining)
         Assert.Equal("Total number of files: 0", count)
         Assert.Empty(Directory.GetFiles(folder))
+        Assert.Equal(2, Directory.GetFiles(defaultFolder).Length)
     End Sub
 End Class

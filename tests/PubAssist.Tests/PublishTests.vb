@@ -15,8 +15,8 @@ Public Class PublishTests
         Return Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(folder.Length + 1)).OrderBy(Function(f) f).ToArray()
     End Function
 
-    Private Shared Function ArchiveEntries(profile As String) As String()
-        Dim zip = Directory.GetFiles(Path.Combine(UI.Documents, "PubAssist Archives"), profile & "_*.zip").Single()
+    Private Shared Function ArchiveEntries(profile As String, Optional folder As String = Nothing) As String()
+        Dim zip = Directory.GetFiles(If(folder, Path.Combine(UI.Documents, "PubAssist Archives")), profile & "_*.zip").Single()
         Using archive = ZipFile.OpenRead(zip)
             Return archive.Entries.Select(Function(e) e.FullName).ToArray()
         End Using
@@ -27,6 +27,8 @@ Public Class PublishTests
         Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
         MakeSite(source, staging)
         UI.WriteProfiles({"StagingGuide", source, staging, production})
+        Dim archives = UI.NewFolder("archives")
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = archives
         Dim toPublish = "", published = "", expanded = 0, collapsed = 0, clipboard = ""
         Dim messages As List(Of String) = Nothing, publishing As List(Of String) = Nothing
         UI.Run(Sub()
@@ -49,7 +51,8 @@ Public Class PublishTests
                            End Sub))
                End Sub)
         Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(staging))
-        Assert.Equal({"old.html"}, ArchiveEntries("StagingGuide"))
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = ""
+        Assert.Equal({"old.html"}, ArchiveEntries("StagingGuide", archives))
         Assert.Empty(publishing)
         Assert.Equal({"3", "3"}, {toPublish, published})
         Assert.Equal({555, 380}, {expanded, collapsed})

@@ -10,11 +10,23 @@ Public Class StagingToProdTests
         File.WriteAllText(Path.Combine(staging, "sub", "page.html"), "page")
         File.WriteAllText(Path.Combine(production, "old.html"), "old")
         UI.WriteProfiles({"ToProd", "/unused", staging, production})
+        Dim archives = UI.NewFolder("archives")
         Dim progress = ""
         Dim messages As List(Of String) = Nothing
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
                    UI.SelectProfile(main, "ToProd")
+                   UI.Answering(Sub() main.OptionsToolStripMenuItem.PerformClick(),
+                                UI.WhenReady(Of PubAssist.Options)(Function(o) True,
+                                                                   Sub(o)
+                                                                       UI.Answering(Sub() o.btnArchiveLocation.PerformClick(),
+                                                                                    UI.WhenReady(Of PubAssist.NewArchiveLocation)(Function(n) True,
+                                                                                                                                  Sub(n)
+                                                                                                                                      n.chkMove.Checked = True
+                                                                                                                                      n.Button1.PerformClick()
+                                                                                                                                  End Sub, archives))
+                                                                       o.btnOK.PerformClick()
+                                                                   End Sub))
                    messages = UI.Answering(Sub() main.btnStagingToProd.PerformClick(),
                                 UI.WhenReady(Of PubAssist.StagingToProd)(Function(w) w.btnCancel.Text = "Close",
                                                                          Sub(w)
@@ -24,7 +36,8 @@ Public Class StagingToProdTests
                End Sub)
         Dim files = Directory.GetFiles(production, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(production.Length + 1)).OrderBy(Function(f) f)
         Assert.Equal({"new.html", "sub/page.html"}, files)
-        Dim zip = Directory.GetFiles(Path.Combine(UI.Documents, "PubAssist Archives"), "ToProd_*.zip").Single()
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = ""
+        Dim zip = Directory.GetFiles(archives, "ToProd_*.zip").Single()
         Using archive = ZipFile.OpenRead(zip)
             Assert.Equal({"old.html"}, archive.Entries.Select(Function(e) e.FullName))
         End Using
