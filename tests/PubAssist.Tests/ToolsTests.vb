@@ -1,14 +1,31 @@
 Public Class ToolsTests
 
     <Fact>
-    Public Sub CheckForUpdateFromTheStatusBarFindsTheLatestVersion()
+    Public Sub CheckForUpdateFromTheStatusBarOffersAHigherVersion()
         UI.WriteProfiles()
-        UI.Run(Sub()
-                   Dim main = UI.ShowMain()
-                   main.ToolStripStatusLabel2.PerformClick()
-                   UI.WaitUntil(Function() main.ToolStripStatusLabel2.Text = "You have the latest version!")
-                   Assert.False(main.ToolStripProgressBar1.Visible)
-               End Sub)
+        ' The update server stand-in serves the repository's stubs/update-server folder.
+        Dim root = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not Directory.Exists(Path.Combine(root.FullName, "stubs", "update-server"))
+            root = root.Parent
+        End While
+        Dim served = Path.Combine(root.FullName, "stubs", "update-server", "Help", "InfoDev", "InfoDev_Tools", "PubAssist", "version.txt")
+        Dim current = File.ReadAllText(served)
+        Dim offer As List(Of String) = Nothing, status = ""
+        File.WriteAllText(served, "2.0.0.0" & vbLf)
+        Try
+            UI.Run(Sub()
+                       Dim main = UI.ShowMain()
+                       offer = UI.Answering(Sub()
+                                                main.ToolStripStatusLabel2.PerformClick()
+                                                UI.WaitUntil(Function() Not main.ToolStripStatusLabel2.Text.StartsWith("Checking"))
+                                            End Sub, UI.Choosing("", yes:=False))
+                       status = main.ToolStripStatusLabel2.Text
+                   End Sub)
+        Finally
+            File.WriteAllText(served, current)
+        End Try
+        Assert.Equal("An update is available. Do you wish to download now?", Assert.Single(offer))
+        Assert.Equal("Check for Update", status)
     End Sub
 
     <Fact>
