@@ -33,8 +33,8 @@ Public Class Archives
         For Each fi In allArchiveFiles
             lvwItem = lvArchives.Items.Add(fi.Name)
 
-            'divide by 1024 for KB (Kilobytes)
-            lvwItem.SubItems.Add(fi.Length \ 1024 + 1)
+            'divide by 1024 for KB (Kilobytes), rounded up
+            lvwItem.SubItems.Add((fi.Length + 1023) \ 1024)
             lvwItem.SubItems.Add(fi.CreationTime)
         Next
         Me.Icon = My.Resources.PubAssist
@@ -120,8 +120,8 @@ ErrorHandler:
         Dim lvwItem As ListViewItem
         For Each fi In allArchiveFiles
             lvwItem = lvArchives.Items.Add(fi.Name)
-            ' Integer division plus one: 2,048 bytes shows 3 and an empty file shows 1.
-            lvwItem.SubItems.Add(fi.Length \ 1024 + 1)
+            ' Rounded up to whole KB: 2,048 bytes shows 2, 2,049 shows 3 and an empty file shows 0.
+            lvwItem.SubItems.Add((fi.Length + 1023) \ 1024)
             lvwItem.SubItems.Add(fi.CreationTime)
         Next
 
@@ -196,8 +196,11 @@ Class ListViewItemComparer
 
     Public Function Compare(x As Object, y As Object) As Integer _
         Implements System.Collections.IComparer.Compare
-        ' Compares the cell text, so sizes sort as strings ("10" comes before "9") and dates sort
-        ' by their displayed text. Each click sorts ascending; there is no toggle.
-        Return [String].Compare((CType(x, ListViewItem)).SubItems(col).Text, (CType(y, ListViewItem)).SubItems(col).Text)
+        ' Sizes sort as numbers and dates as dates; names sort as text. Each click sorts
+        ' ascending; there is no toggle.
+        Dim a As String = (CType(x, ListViewItem)).SubItems(col).Text, b As String = (CType(y, ListViewItem)).SubItems(col).Text
+        If col = 1 Then Return CLng(a).CompareTo(CLng(b))
+        If col = 2 Then Return CDate(a).CompareTo(CDate(b))
+        Return [String].Compare(a, b)
     End Function 'Compare
 End Class 'ListViewItemComparer

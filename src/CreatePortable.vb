@@ -20,8 +20,13 @@ Public Class CreatePortable
             MsgBox("You must first select a location.")
         Else
             Cursor = Cursors.WaitCursor
-            ' Only the executable is copied; True overwrites an earlier copy there.
-            System.IO.File.Copy(ExeLocation, DestPath, True)
+            ' Only the executable is copied; True overwrites an earlier copy there. A folder that
+            ' is missing, not writable or the program's own shows why instead.
+            Try
+                System.IO.File.Copy(ExeLocation, DestPath, True)
+            Catch ex As Exception
+                msg = ex.Message
+            End Try
             Cursor = Cursors.Default
             MsgBox(msg, , msgCaption)
         End If

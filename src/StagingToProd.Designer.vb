@@ -36,6 +36,10 @@ Partial Class StagingToProd
         '
         Me.BackgroundWorker1.WorkerReportsProgress = True
         '
+        'BackgroundWorker2
+        '
+        Me.BackgroundWorker2.WorkerSupportsCancellation = True
+        '
         'txtProgress
         '
         Me.txtProgress.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

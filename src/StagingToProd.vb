@@ -16,8 +16,8 @@ Public Class StagingToProd
         End If
 
         Dim okzip As New DirectoryInfo(OutputDir)
-        ' Like the check in the second worker, this looks only at top-level files.
-        Dim has_files = okzip.EnumerateFiles().Any()
+        ' Like the check in the second worker, this looks at files at every depth.
+        Dim has_files = okzip.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
         If has_files Then
             AppendTextBox(txtProgress, vbCrLf & "Archiving existing Production files...")
@@ -171,10 +171,15 @@ L0:     Select Case Err.Number
         ' ends.
         Select Case btnCancel.Text
             Case "Cancel"
-                If BackgroundWorker1.IsBusy = True Then
-                    If BackgroundWorker1.WorkerSupportsCancellation Then
-                        ' Cancel the asynchronous operation.
-                        BackgroundWorker1.CancelAsync()
+                If BackgroundWorker2.IsBusy = True Then
+                    If BackgroundWorker2.WorkerSupportsCancellation Then
+                        ' Cancel the asynchronous operation, which Load started; the window stays
+                        ' until it has stopped, so that it does not write to a closed window.
+                        BackgroundWorker2.CancelAsync()
+                        Do While BackgroundWorker2.IsBusy
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(20)
+                        Loop
                     End If
                 End If
                 GoTo L1
@@ -245,14 +250,18 @@ L0:     Select Case Err.Number
         End If
 
         Dim okzip As New DirectoryInfo(OutputDir)
-        ' EnumerateFiles looks only at the top level. A production folder that holds only
-        ' subfolders counts as empty, so it is neither archived nor cleaned.
-        Dim has_files = okzip.EnumerateFiles().Any()
+        ' Files at every depth count, so a production folder that holds only subfolders is
+        ' archived and cleaned too.
+        Dim has_files = okzip.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
+        ' Cancel stops the work before the archive, before the clean-up and before the copy.
+        If BackgroundWorker2.CancellationPending Then e.Cancel = True : Exit Sub
         If has_files Then
             AppendTextBox(txtProgress, vbCrLf & "Archiving existing Production files...")
             ZipFile.CreateFromDirectory(OutputDir, zipPath)
             AppendTextBox(txtProgress, vbCrLf & "Production files successfully archived.")
+
+            If BackgroundWorker2.CancellationPending Then e.Cancel = True : Exit Sub
 
             ' This removes files at every depth but leaves the folder tree in place.
             DeleteFilesFromFolder(OutputDir)
@@ -265,6 +274,8 @@ L0:     Select Case Err.Number
         ' Staging is copied by zipping it into the production folder and extracting it there.
         ' Extraction does not overwrite existing files, so it depends on the clean-up above.
         Dim Path_to_zipfile As String = OutputDir & "\TempArchive.zip"
+
+        If BackgroundWorker2.CancellationPending Then e.Cancel = True : Exit Sub
 
         ZipFile.CreateFromDirectory(StagingDir, Path_to_zipfile)
         ZipFile.ExtractToDirectory(Path_to_zipfile, OutputDir)
@@ -283,9 +294,9 @@ L0:     Select Case Err.Number
         AppendTextBox(txtProgress, vbCrLf & vbCrLf & "Finished!")
 
 L0:     Select Case Err.Number
-            ' Codes 0, 5 and 20 are resumed without a message. Every other code is shown in a
+            ' Codes 0 and 20 are resumed without a message. Every other code is shown in a
             ' message box.
-            Case 0, 5, 20 : Resume Next '*** added
+            Case 0, 20 : Resume Next '*** added
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select

@@ -38,10 +38,10 @@ Public Class TeamManagement
             For Each theTeam As XmlNode In TeamsNodes
                 Dim TeamName As String
                 Dim TeamLabel As String
-                ' A Team without a Name or Email child raises an error here, which the handler at
-                ' L0 reports.
-                TeamName = theTeam.SelectSingleNode("Name").InnerText
-                TeamLabel = theTeam.SelectSingleNode("Email").InnerText
+                ' A Team without a Name or Email child gets an empty cell, so that the next save
+                ' keeps it and the teams after it.
+                TeamName = theTeam.SelectSingleNode("Name")?.InnerText
+                TeamLabel = theTeam.SelectSingleNode("Email")?.InnerText
                 lvTeam.Items.Add(New ListViewItem(New String() {(TeamName), (TeamLabel)}))
             Next
         Else
@@ -138,7 +138,9 @@ L0:
             .SelectedPath = "C:\"
         End With
 
-        If backDir.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Not File.Exists(XMLPath) Then
+            MsgBox("There is no Teams.xml file the expected location.", MsgBoxStyle.Exclamation, "Missing Teams.xml")
+        ElseIf backDir.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Overwrite is on, so an earlier backup in the same folder is replaced; the fixed name
             ' matches the default in the restore dialog.
             My.Computer.FileSystem.CopyFile(XMLPath, backDir.SelectedPath + "\PubAssistEmailTeams.xml", True)
@@ -148,6 +150,9 @@ L0:
     End Sub
 
     Private Sub RestoreToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestoreToolStripMenuItem.Click
+        ' A file that cannot be read as teams puts the list back as it was; teams.xml is untouched.
+        On Error GoTo L0
+        Dim previousTeams As ListViewItem() = lvTeam.Items.Cast(Of ListViewItem).ToArray()
 
         With OpenFileDialog1
             .Title = "Please select a previous Teams backup."
@@ -166,10 +171,6 @@ L0:
                 .Columns.Add("Team Email", -2, System.Windows.Forms.HorizontalAlignment.Left)
             End With
 
-            ' The chosen file replaces the stored list first, so the saved file matches what the
-            ' list view shows after the restore.
-            My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, Application.UserAppDataPath & "\teams.xml", True)
-
             Dim XMLPath As String = OpenFileDialog1.FileName
 
             If File.Exists(XMLPath) Then
@@ -185,10 +186,19 @@ L0:
                     TeamLabel = theTeam.SelectSingleNode("Email").InnerText
                     lvTeam.Items.Add(New ListViewItem(New String() {(TeamName), (TeamLabel)}))
                 Next
+                ' Once read, the chosen file replaces the stored list, so the saved file matches
+                ' what the list view shows after the restore.
+                My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, Application.UserAppDataPath & "\teams.xml", True)
             Else
                 MsgBox("There is no Teams.xml file the expected location.", MsgBoxStyle.Exclamation, "Missing Teams.xml")
             End If
         End If
+        Exit Sub
+
+L0:
+        lvTeam.Items.Clear()
+        lvTeam.Items.AddRange(previousTeams)
+        MsgBox(Err.Number.ToString & ": " & Err.Description)
 
     End Sub
 

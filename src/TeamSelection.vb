@@ -50,10 +50,10 @@ Public Class TeamSelection
             xmlTeamDataList = xmlTeamData.SelectNodes("Teams/Team")
 
             For Each xn As XmlNode In xmlTeamDataList
-                ' A Team element without a Name or Email child makes this line throw and stops
-                ' loading the rest of the list.
-                Dim teamName As String = xn.SelectSingleNode("Name").InnerText
-                Dim teamEmail As String = xn.SelectSingleNode("Email").InnerText
+                ' A Team element without a Name or Email child gets an empty cell, so that the next
+                ' save keeps it and the teams after it.
+                Dim teamName As String = xn.SelectSingleNode("Name")?.InnerText
+                Dim teamEmail As String = xn.SelectSingleNode("Email")?.InnerText
 
                 ' Every row gets two subitems, which SaveTeamsToXML relies on when it reads
                 ' SubItems(1).

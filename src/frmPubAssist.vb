@@ -24,9 +24,16 @@ Public Class frmPubAssist
         ' Acts only when the bar is already full. The timer path leaves it at 100 after finding
         ' the latest version, so this runs straight away on a later click.
         If ToolStripProgressBar1.Value = 100 Then
-            Dim sr7 As HttpWebResponse = DirectCast(WebRequest.Create(
+            Dim sr7 As HttpWebResponse
+            Try
+                sr7 = DirectCast(WebRequest.Create(
                     "https://documentation.example/Help/InfoDev/InfoDev_Tools/PubAssist/version.txt").GetResponse, HttpWebResponse)
+            Catch ex As WebException
+                ' The timer's check that follows says so.
+                Exit Sub
+            End Try
             Dim srs8 As String = New StreamReader(sr7.GetResponseStream).ReadToEnd
+            sr7.Close()
 
             Dim localVersion As String
             Dim onlineVersion As String
@@ -278,6 +285,10 @@ Public Class frmPubAssist
 
         Dim itm As New ListViewItem
 
+        If lstProfiles1.SelectedItems.Count = 0 Then
+            MsgBox("You must select a profile from the Profiles list.", MsgBoxStyle.Exclamation, "Publishing Assistant")
+            Exit Sub
+        End If
         lstProfiles1.FocusedItem.Text = txtProfileName2.Text
         lstProfiles1.FocusedItem.SubItems(1).Text = txtProfileSource2.Text
         lstProfiles1.FocusedItem.SubItems(2).Text = txtProfileStagingLoc2.Text
@@ -303,7 +314,7 @@ Public Class frmPubAssist
             'Verify Staging and Prod locations as needed.
 
             If chkStaging.Checked = True Then
-                selectedPath = lstProfiles1.FocusedItem.SubItems(2).Text
+                selectedPath = lstProfiles1.FocusedItem?.SubItems(2).Text
                 If Not Directory.Exists(txtProfileStagingLoc2.Text) Then
                     MsgBox("The staging folder cannot be located." & vbCrLf & "Please verify the location of the staging folder and try again." & vbCrLf & vbCrLf & "(Hint: Verify that you are connected through VPN if working remote. If connected to VPN for an extended period, try reconnecting.)", MsgBoxStyle.Exclamation, "Invalid Staging Folder")
                     Exit Sub
@@ -312,7 +323,7 @@ Public Class frmPubAssist
             ' The Staging and Production boxes clear each other, so only one of these branches
             ' sets selectedPath.
             If chkProduction.Checked = True Then
-                selectedPath = lstProfiles1.FocusedItem.SubItems(3).Text
+                selectedPath = lstProfiles1.FocusedItem?.SubItems(3).Text
                 If Not Directory.Exists(txtProfilePubLoc2.Text) Then
                     MsgBox("The production folder cannot be located." & vbCrLf & "Please verify the location of the production folder and try again." & vbCrLf & vbCrLf & "(Hint: Verify that you are connected through VPN if working remote. If connected to VPN for an extended period, try reconnecting.)", MsgBoxStyle.Exclamation, "Invalid Production Folder")
                     Exit Sub
@@ -521,8 +532,9 @@ ErrorHandler:
                 SelectedProdFolder = lstProfiles1.FocusedItem.SubItems(3).Text
 
                 ' The archive path is ZipArchiveLocation, then the profile name, an underscore,
-                ' CurrentDateTime and ".zip".
-                zipPath = My.Settings.ZipArchiveLocation + "\" + txtProfileName2.Text + "_" + CurrentDateTime + ".zip"
+                ' the time of this selection and ".zip", so that a later publish of the same
+                ' profile does not find its archive name taken.
+                zipPath = My.Settings.ZipArchiveLocation + "\" + txtProfileName2.Text + "_" + Now.ToString("yyyyMMdd-HHmmss") + ".zip"
 
                 Dim di As DirectoryInfo = New DirectoryInfo(sourcePath)
 
@@ -759,10 +771,18 @@ ErrorHandler:
                 Dim resp As HttpWebResponse = DirectCast(sr.GetResponse, HttpWebResponse)
                 Dim sr2 As StreamReader = New StreamReader(resp.GetResponseStream)
                 Dim srs As String = sr2.ReadToEnd
+                sr2.Close()
                 Dim localVersion As String
                 Dim onlineVersion As String
                 onlineVersion = srs
                 localVersion = Application.ProductVersion
+                ' A request that failed leaves no version to compare, so the check ends here.
+                If Err.Number <> 0 Then
+                    ToolStripStatusLabel2.Text = "Could not check for update"
+                    ToolStripProgressBar1.Value = 0
+                    Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 If onlineVersion.Contains(localVersion) Then
                     ToolStripStatusLabel2.Text = "You have the latest version!"
                     ToolStripProgressBar1.Visible = False
@@ -791,7 +811,7 @@ ErrorHandler:
                             WebBrowser1.Navigate(GlobalVariables.PubAssistExecutable)
                             Exit Select
                     End Select
-                    Cursor = Cursors.WaitCursor
+                    Cursor = Cursors.Default
                 End If
 
             End If

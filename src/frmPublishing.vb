@@ -7,6 +7,7 @@ Public Class frmPublishing
     Public stop_time As DateTime
     Public elapsed_time As TimeSpan
     Public PublishedFileCount As Integer
+    Private ZipOutputSelected As Boolean
 
     ''' <summary>
     ''' The signature must match SetLabelText_ThreadSafe, because that method invokes itself through
@@ -38,6 +39,8 @@ Public Class frmPublishing
         End If
         
         lblTimeToProcessResult.Text = ""
+        ' Read here, on the main form's thread; the worker's thread has its own default forms.
+        ZipOutputSelected = frmPubAssist.chkZipOutput.Checked
         ' This must be set before the worker starts, because RunWorkerCompleted subtracts it.
         start_time = Now
         PublishedFileCount = 0
@@ -69,9 +72,8 @@ err_Load:
         End If
 
         Dim DirectoryInfo As DirectoryInfo = New DirectoryInfo(selectedPath)
-        ' Only files directly in the top level count. A folder that holds only subfolders is
-        ' treated as empty and is not archived.
-        Dim sourceOutputHasFiles = DirectoryInfo.EnumerateFiles().Any()
+        ' Files at every depth count, so a folder that holds only subfolders is archived too.
+        Dim sourceOutputHasFiles = DirectoryInfo.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
         If sourceOutputHasFiles Then
             SetLabelText_ThreadSafe(lblArchivingExistingContent, "1. Archiving existing published content...")
@@ -94,10 +96,13 @@ err_Load:
         Else
             SetLabelText_ThreadSafe(lblProgress, "Finished archiving... publishing new content...")
         End If
-        picArchiving.Image = My.Resources.Check_mark_32_grn
+        picArchiving.Invoke(New MethodInvoker(AddressOf SetArchivedImage))
 
         BackgroundWorker1.ReportProgress(40)
 
+        ' Cancel stops the work here, before the output folder is cleaned, and before each entry
+        ' is copied below.
+        If BackgroundWorker1.CancellationPending Then e.Cancel = True : Exit Sub
         If CleanOutputSelected = True Then
             SetLabelText_ThreadSafe(lblProgress, "Cleaning the output folder...")
             DeleteFilesFromFolder(selectedPath)
@@ -113,6 +118,7 @@ publish_new_content:
         ' Only top-level entries are iterated. Each subfolder is copied whole, so the log gets one
         ' line per top-level entry, not one per file.
         For Each item As FileSystemInfo In dirInfo.GetFileSystemInfos()
+            If BackgroundWorker1.CancellationPending Then e.Cancel = True : Exit Sub
             Dim newPath As String = System.IO.Path.Combine(selectedPath, item.Name)
             If TypeOf item Is FileInfo Then
                 ' Existing files are overwritten. Files already in the output that are not in the
@@ -140,17 +146,18 @@ err_BackgroundWorker1_DoWork:
             Case 57
                 ' If the zip option is unchecked, error 57 shows no message and the worker simply
                 ' ends.
-                If frmPubAssist.chkZipOutput.Checked = True Then
+                If ZipOutputSelected = True Then
                     Dim zipMsg As String
                     zipMsg = "Your selected output folder (" & startPath & ") could not be located for archiving." & vbNewLine & "Do you want to continue?"
                     Dim zipTitle As String = "Zip Archive - Location not found"
                     Dim zipStyle = vbYesNo Or vbCritical Or vbDefaultButton2
                     Dim zipResponse = MsgBox(zipMsg, zipStyle, zipTitle)
-                    ' Yes deletes the output files and jumps back to the copy step, skipping
-                    ' archiving and cleaning. No ends the worker with nothing copied.
+                    ' Yes deletes the output files and resumes at the copy step, skipping
+                    ' archiving and cleaning; Resume clears the error. No ends the worker with
+                    ' nothing copied.
                     If zipResponse = vbYes Then
                         DeleteFilesFromFolder(selectedPath)
-                        GoTo publish_new_content
+                        Resume publish_new_content
                     ElseIf zipResponse = vbNo Then
                         Exit Sub
                     End If
@@ -177,6 +184,13 @@ err_BackgroundWorker1_DoWork:
         End If
     End Sub
     Delegate Sub SetTextCallback([text] As String)
+
+    ''' <summary>
+    ''' Marks the archiving step done; the worker invokes it on the UI thread.
+    ''' </summary>
+    Private Sub SetArchivedImage()
+        picArchiving.Image = My.Resources.Check_mark_32_grn
+    End Sub
 
     Public Sub PlayBackgroundSoundResource()
         ' Setting 3 and any unknown value both play the two-tone sound.
@@ -239,6 +253,12 @@ err_BackgroundWorker1_DoWork:
         If BackgroundWorker1.IsBusy = True AndAlso
             BackgroundWorker1.WorkerSupportsCancellation = True Then
             BackgroundWorker1.CancelAsync()
+            ' The window stays until the worker has stopped, so that it does not write to a closed
+            ' window.
+            Do While BackgroundWorker1.IsBusy
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
         End If
         ' The main form's profile selection is cleared whenever this form closes through this
         ' button, whether the button reads Cancel or Close.
@@ -272,10 +292,8 @@ err_BackgroundWorker1_DoWork:
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         stop_time = Now
         elapsed_time = stop_time.Subtract(start_time)
-        ' The colon is a literal inside a numeric format, so the rounded seconds are split as
-        ' digits and are not minutes and seconds. For example, 75.4 s shows "0:75" and 123.4 s
-        ' shows "1:23".
-        lblTimeToProcessResult.Text = elapsed_time.TotalSeconds.ToString("0:00")
+        ' Minutes and seconds, for example 75.4 s shows "1:15".
+        lblTimeToProcessResult.Text = elapsed_time.ToString("m\:ss")
         ' This counts every file now under the output folder, recursively, including any left from
         ' earlier runs.
         lblFilesPublishedResult.Text = Directory.GetFiles(selectedPath, "*.*", SearchOption.AllDirectories).Count

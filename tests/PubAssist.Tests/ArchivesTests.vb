@@ -33,11 +33,11 @@ Public Class ArchivesTests
                                                                         sorted = Rows(a.lvArchives)
                                                                     End Sub))
                End Sub)
-        Assert.Equal({"Big_1.zip 11", "Small_1.zip 3"}, listed.OrderBy(Function(r) r))
+        Assert.Equal({"Big_1.zip 10", "Small_1.zip 2"}, listed.OrderBy(Function(r) r))
         Assert.Equal("Total number of files: 2", count)
         Assert.Equal("Total size of archives: 0.01 MB", total)
-        ' The size column sorts as text: "11" before "3".
-        Assert.Equal({"Big_1.zip 11", "Small_1.zip 3"}, sorted)
+        ' The size column sorts as numbers: 2 before 10.
+        Assert.Equal({"Small_1.zip 2", "Big_1.zip 10"}, sorted)
     End Sub
 
     <Fact>

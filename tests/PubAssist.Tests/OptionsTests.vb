@@ -70,7 +70,8 @@ Public Class OptionsTests
     <Fact>
     Public Sub TeamManagementAddsTeamsThatTheEmailDialogLists()
         UI.WriteProfiles()
-        File.Delete(Path.Combine(UI.AppData, "teams.xml"))
+        ' A team without an e-mail address stays, and so do the teams after it.
+        File.WriteAllText(Path.Combine(UI.AppData, "teams.xml"), "<Teams><Team><Name>Old</Name></Team><Team><Name>Zed</Name><Email>zed@example.com</Email></Team></Teams>")
         Dim refusal As List(Of String) = Nothing
         InOptions(Sub(o)
                       UI.Answering(Sub() o.btnTeamManagement.PerformClick(),
@@ -84,11 +85,11 @@ Public Class OptionsTests
                   End Sub)
         Assert.Equal("You must enter a team name and team email address.", Assert.Single(refusal))
         Dim saved = XDocument.Load(Path.Combine(UI.AppData, "teams.xml")).Descendants("Team").Select(Function(t) t.Element("Name").Value & " " & t.Element("Email").Value)
-        Assert.Equal({"Editors editors@example.com"}, saved)
+        Assert.Equal({"Editors editors@example.com", "Old ", "Zed zed@example.com"}, saved)
         UI.Run(Sub()
                    Dim teams = Global.PubAssist.My.MyProject.Forms.TeamSelection
                    teams.Show()
-                   Assert.Equal({"Editors"}, teams.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                   Assert.Equal({"Editors", "Old", "Zed"}, teams.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                End Sub)
     End Sub
 
@@ -97,12 +98,16 @@ Public Class OptionsTests
         UI.WriteProfiles()
         File.Delete(Path.Combine(UI.AppData, "teams.xml"))
         Dim backup = UI.NewFolder("teams")
+        Dim notATeamsFile = Path.Combine(backup, "notes.txt")
+        File.WriteAllText(notATeamsFile, "not teams")
         Dim afterDelete As String() = Nothing, afterDeleteAll As String() = Nothing, restored As String() = Nothing
+        Dim noBackup As List(Of String) = Nothing, refused As List(Of String) = Nothing, afterRefusal As String() = Nothing
         Dim names = Function(t As PubAssist.TeamManagement) t.lvTeam.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
         InOptions(Sub(o)
                       UI.Answering(Sub() o.btnTeamManagement.PerformClick(),
                                    UI.WhenReady(Of PubAssist.TeamManagement)(Function(t) True,
                                                                              Sub(t)
+                                                                                 noBackup = UI.Answering(Sub() t.BackupToolStripMenuItem.PerformClick(), UI.Choosing(backup))
                                                                                  For Each team In {"Alpha", "Beta", "Gamma"}
                                                                                      t.txtTeamName.Text = team
                                                                                      t.txtTeamEmail.Text = team.ToLower() & "@example.com"
@@ -116,11 +121,16 @@ Public Class OptionsTests
                                                                                  afterDeleteAll = names(t)
                                                                                  UI.Answering(Sub() t.RestoreToolStripMenuItem.PerformClick(), UI.Choosing(Path.Combine(backup, "PubAssistEmailTeams.xml")))
                                                                                  restored = names(t)
+                                                                                 refused = UI.Answering(Sub() t.RestoreToolStripMenuItem.PerformClick(), UI.Choosing(notATeamsFile))
+                                                                                 afterRefusal = names(t)
                                                                              End Sub))
                   End Sub)
         Assert.Equal({"Alpha", "Gamma"}, afterDelete)
         Assert.Empty(afterDeleteAll)
         Assert.Equal({"Alpha", "Gamma"}, restored)
+        Assert.Equal("There is no Teams.xml file the expected location.", Assert.Single(noBackup))
+        Assert.Single(refused)
+        Assert.Equal({"Alpha", "Gamma"}, afterRefusal)
         Dim saved = XDocument.Load(Path.Combine(UI.AppData, "teams.xml")).Descendants("Name").Select(Function(n) n.Value)
         Assert.Equal({"Alpha", "Gamma"}, saved)
     End Sub

@@ -76,6 +76,9 @@ Public Class ProfileTests
         UI.WriteProfiles({"Alpha", "/a/src", "/a/stg", "/a/prod"}, {"Beta", "/b/src", "/b/stg", "/b/prod"})
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
+                   Dim refusal = UI.Messages(Sub() main.btnProfileUpdate1.PerformClick())
+                   Assert.Equal("You must select a profile from the Profiles list.", Assert.Single(refusal))
+                   Assert.Equal({"Alpha", "Beta"}, UI.SavedProfiles())
                    UI.SelectProfile(main, "Beta")
                    main.txtProfileName2.Text = "Beta2"
                    main.txtProfilePubLoc2.Text = "/b/prod2"

@@ -111,9 +111,15 @@ Public Class PublishTests
         UI.WriteProfiles({"NoSource", source & "-missing", staging, staging}, {"NoTarget", source, staging, staging})
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
-                   UI.SelectProfile(main, "NoSource")
+                   main.txtProfileSource2.Text = source
+                   main.txtProfileStagingLoc2.Text = staging
                    main.chkStaging.Checked = True
                    Dim messages = UI.Messages(Sub() main.btnPublish.PerformClick())
+                   Assert.StartsWith("You must select a profile from the Profiles list.", Assert.Single(messages))
+
+                   UI.SelectProfile(main, "NoSource")
+                   main.chkStaging.Checked = True
+                   messages = UI.Messages(Sub() main.btnPublish.PerformClick())
                    Assert.StartsWith("The source folder cannot be located.", Assert.Single(messages))
 
                    UI.SelectProfile(main, "NoTarget")
@@ -123,10 +129,74 @@ Public Class PublishTests
                End Sub)
     End Sub
 
+    ''' <summary>Publishes the selected profile to staging, handing the open window to act.</summary>
+    Private Shared Function Publish(main As PubAssist.frmPubAssist, ready As Func(Of PubAssist.frmPublishing, Boolean),
+                                    act As Action(Of PubAssist.frmPublishing)) As List(Of String)
+        main.chkStaging.Checked = True
+        Return UI.Answering(Sub() main.btnPublish.PerformClick(), UI.WhenReady(Of PubAssist.frmPublishing)(ready, act))
+    End Function
+
+    <Fact>
+    Public Sub CancelStopsThePublishBeforeTheOutputChanges()
+        Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging")
+        MakeSite(source, staging)
+        UI.WriteProfiles({"Cancelled", source, staging, staging})
+        Dim messages As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "Cancelled")
+                   ' Clicked in Load, once the worker has started.
+                   Dim publishing = Global.PubAssist.My.MyProject.Forms.frmPublishing
+                   AddHandler publishing.Load, Sub() publishing.btnCancel.PerformClick()
+                   messages = Publish(main, Function(p) True, Sub(p) p.Close())
+                   Assert.False(publishing.BackgroundWorker1.IsBusy)
+               End Sub)
+        Assert.Empty(messages)
+        Assert.Equal({"old.html"}, Tree(staging))
+    End Sub
+
+    <Fact>
+    Public Sub ASecondPublishArchivesAgainAndATakenArchiveNameAsksOnce()
+        Dim source = UI.NewFolder("source"), staging = UI.NewFolder("staging"), archives = UI.NewFolder("archives")
+        MakeSite(source, staging)
+        UI.WriteProfiles({"Again", source, staging, staging})
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = archives
+        Dim asked As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "Again")
+                   Publish(main, Function(p) p.lblTimeToProcessResult.Text <> "", Sub(p) p.btnCancel.PerformClick())
+                   Threading.Thread.Sleep(1100)
+                   UI.SelectProfile(main, "Again")
+                   Publish(main, Function(p) p.lblTimeToProcessResult.Text <> "", Sub(p) p.btnCancel.PerformClick())
+                   Assert.Equal(2, Directory.GetFiles(archives).Length)
+
+                   ' The zip option asks whether to go on when the archive cannot be written; Yes publishes.
+                   File.WriteAllText(Path.Combine(staging, "old.html"), "old")
+                   Threading.Thread.Sleep(1100)
+                   UI.SelectProfile(main, "Again")
+                   File.WriteAllText(PubAssist.Module1.zipPath, "taken")
+                   main.chkStaging.Checked = True
+                   main.chkZipOutput.Checked = True
+                   Dim answers = 0
+                   asked = UI.Answering(Sub() main.btnPublish.PerformClick(),
+                                        Function(f, text)
+                                            If Not UI.IsMessageBox(f) Then Return If(CType(f, PubAssist.frmPublishing).lblTimeToProcessResult.Text = "", DialogResult.None, DialogResult.Cancel)
+                                            answers += 1
+                                            Return If(answers = 1, DialogResult.Yes, DialogResult.No)
+                                        End Function)
+               End Sub)
+        Global.PubAssist.My.MySettings.Default.UserZipLocation = ""
+        Assert.Equal(1, asked.Count)
+        Assert.StartsWith("Your selected output folder", asked(0))
+        Assert.Equal({"a.html", "b.html", "sub/c.html"}, Tree(staging))
+    End Sub
+
     <Fact>
     Public Sub EmailHandsTheTeamMessageToOutlook()
         UI.WriteProfiles({"MailGuide", "S:\Src\Mail", "S:\Stage\Mail", "P:\Prod\Mail"})
-        File.Delete(Path.Combine(UI.AppData, "teams.xml"))
+        ' A team without an e-mail address stays when a team is added.
+        File.WriteAllText(Path.Combine(UI.AppData, "teams.xml"), "<Teams><Team><Name>Zed</Name></Team></Teams>")
         Global.PubAssist.My.MySettings.Default.StagingUserName = "reviewer"
         Global.PubAssist.My.MySettings.Default.StagingPassword = "s3cret"
         Dim mail As New StringWriter
@@ -149,6 +219,7 @@ Public Class PublishTests
                        System.Console.SetOut(console)
                    End Try
                End Sub)
+        Assert.Equal({"Writers", "Zed"}, XDocument.Load(Path.Combine(UI.AppData, "teams.xml")).Descendants("Name").Select(Function(n) n.Value))
         Dim message = mail.ToString()
         Assert.Contains("To: writers@example.com", message)
         Assert.Contains("Subject: MailGuide Published", message)

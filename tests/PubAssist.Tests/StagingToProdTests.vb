@@ -47,6 +47,26 @@ Public Class StagingToProdTests
     End Sub
 
     <Fact>
+    Public Sub CancelStopsStagingToProdBeforeProductionChanges()
+        Dim staging = UI.NewFolder("staging"), production = UI.NewFolder("production")
+        File.WriteAllText(Path.Combine(staging, "new.html"), "new")
+        File.WriteAllText(Path.Combine(production, "old.html"), "old")
+        UI.WriteProfiles({"Cancelled", "/unused", staging, production})
+        Dim messages As List(Of String) = Nothing
+        UI.Run(Sub()
+                   Dim main = UI.ShowMain()
+                   UI.SelectProfile(main, "Cancelled")
+                   ' Clicked in Load, once the worker has started.
+                   Dim window = Global.PubAssist.My.MyProject.Forms.StagingToProd
+                   AddHandler window.Load, Sub() window.btnCancel.PerformClick()
+                   messages = UI.Messages(Sub() main.btnStagingToProd.PerformClick())
+                   Assert.False(window.BackgroundWorker2.IsBusy)
+               End Sub)
+        Assert.Empty(messages)
+        Assert.Equal({"old.html"}, Directory.GetFiles(production).Select(Function(f) Path.GetFileName(f)))
+    End Sub
+
+    <Fact>
     Public Sub StagingToProdRefusesMissingOrEmptyFolders()
         Dim empty = UI.NewFolder("empty"), staging = UI.NewFolder("staging")
         File.WriteAllText(Path.Combine(staging, "new.html"), "new")
