@@ -21,9 +21,14 @@ Public Class CreatePortable
         Else
             Cursor = Cursors.WaitCursor
             ' Only the executable is copied; True overwrites an earlier copy there. A folder that
-            ' is missing, not writable or the program's own shows why instead.
+            ' is missing, not writable or the program's own shows why instead; Mono would empty a
+            ' file copied onto itself.
             Try
-                System.IO.File.Copy(ExeLocation, DestPath, True)
+                If System.IO.Path.GetFullPath(txtLocation.Text).TrimEnd("\"c, "/"c) = Application.StartupPath Then
+                    msg = "PubAssist already runs from " + txtLocation.Text
+                Else
+                    System.IO.File.Copy(ExeLocation, DestPath, True)
+                End If
             Catch ex As Exception
                 msg = ex.Message
             End Try

@@ -43,7 +43,8 @@ Public Class ToolsTests
         Dim program = Path.Combine(folder, Path.GetFileName(Application.ExecutablePath))
         File.WriteAllText(program, "an earlier copy")
         Dim refusal As List(Of String) = Nothing, placed As List(Of String) = Nothing, missing As List(Of String) = Nothing
-        Dim cursor As Cursor = Nothing
+        Dim cursor As Cursor = Nothing, own As List(Of String) = Nothing
+        Dim length = New FileInfo(Application.ExecutablePath).Length
         UI.Run(Sub()
                    Dim main = UI.ShowMain()
                    UI.Answering(Sub() main.CreatePortableVersionToolStripMenuItem.PerformClick(),
@@ -55,6 +56,8 @@ Public Class ToolsTests
                                                                               c.txtLocation.Text = folder & "-missing"
                                                                               missing = UI.Messages(Sub() c.btnCreate.PerformClick())
                                                                               cursor = c.Cursor
+                                                                              c.txtLocation.Text = Application.StartupPath
+                                                                              own = UI.Messages(Sub() c.btnCreate.PerformClick())
                                                                           End Sub))
                End Sub)
         Assert.Equal("You must first select a location.", Assert.Single(refusal))
@@ -63,5 +66,7 @@ Public Class ToolsTests
         Assert.Contains(folder & "-missing", Assert.Single(missing))
         Assert.DoesNotContain("has been placed", missing(0))
         Assert.Equal(Cursors.Default, cursor)
+        Assert.Equal("PubAssist already runs from " & Application.StartupPath, Assert.Single(own))
+        Assert.Equal(length, New FileInfo(Application.ExecutablePath).Length)
     End Sub
 End Class
