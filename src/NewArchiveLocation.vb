@@ -42,7 +42,7 @@ Public Class NewArchiveLocation
         ElseIf chkMove.Checked Then
 
             ' Zips from every subfolder land side by side in one folder. A name already present
-            ' there raises an error, which On Error Resume Next skips, leaving that file behind.
+            ' there raises an error, which is reported below; that file stays behind.
             For Each file As String In My.Computer.FileSystem.GetFiles(ChangingFromFolder,
                                                                        FileIO.SearchOption.SearchAllSubDirectories,
                                                                        "*.zip")
@@ -51,6 +51,14 @@ Public Class NewArchiveLocation
                 My.Computer.FileSystem.
                     MoveFile(file, SelectedArchiveLocation + "\" + SourceFileInfo.Name)
             Next
+        End If
+
+        ' A cancelled delete or a zip that could not be moved keeps the current location; a missing
+        ' old folder has nothing to delete or move.
+        If Err.Number <> 0 AndAlso System.IO.Directory.Exists(ChangingFromFolder) Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Change Archive Location")
+            Me.Close()
+            Exit Sub
         End If
 
         My.Settings.UserZipLocation = SelectedArchiveLocation

@@ -65,6 +65,22 @@ Public Class OptionsTests
             Assert.Equal(choice <> "Delete", Directory.Exists(current))
             Assert.Equal(choice = "Move", File.Exists(Path.Combine(defaultFolder, "Guide_1.zip")))
         Next
+
+        ' A zip of the same name in the new folder stops the move with a message; the location stays.
+        Dim old = UI.NewFolder("archives"), taken = UI.NewFolder("taken")
+        File.WriteAllText(Path.Combine(old, "Guide_1.zip"), "zip")
+        File.WriteAllText(Path.Combine(taken, "Guide_1.zip"), "other")
+        Settings.UserZipLocation = old
+        Dim refusal As List(Of String) = Nothing
+        InOptions(Sub(o) UI.Answering(Sub() o.btnArchiveLocation.PerformClick(),
+                                      UI.WhenReady(Of PubAssist.NewArchiveLocation)(Function(n) True,
+                                                                                    Sub(n)
+                                                                                        n.chkMove.Checked = True
+                                                                                        refusal = UI.Messages(Sub() n.Button1.PerformClick())
+                                                                                    End Sub, taken)))
+        Assert.Single(refusal)
+        Assert.Equal(old, Settings.UserZipLocation)
+        Assert.True(File.Exists(Path.Combine(old, "Guide_1.zip")))
     End Sub
 
     <Fact>
