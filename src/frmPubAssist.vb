@@ -24,20 +24,20 @@ Public Class frmPubAssist
         ' Acts only when the bar is already full. The timer path leaves it at 100 after finding
         ' the latest version, so this runs straight away on a later click.
         If ToolStripProgressBar1.Value = 100 Then
-            Dim sr7 As HttpWebResponse
+            Dim resp As HttpWebResponse
             Try
-                sr7 = DirectCast(WebRequest.Create(
+                resp = DirectCast(WebRequest.Create(
                     "https://documentation.example/Help/InfoDev/InfoDev_Tools/PubAssist/version.txt").GetResponse, HttpWebResponse)
             Catch ex As WebException
                 ' The timer's check that follows says so.
                 Exit Sub
             End Try
-            Dim srs8 As String = New StreamReader(sr7.GetResponseStream).ReadToEnd
-            sr7.Close()
+            Dim srs As String = New StreamReader(resp.GetResponseStream).ReadToEnd
+            resp.Close()
 
             Dim localVersion As String
             Dim onlineVersion As String
-            onlineVersion = srs8
+            onlineVersion = srs
             localVersion = Application.ProductVersion
             If onlineVersion.Contains(localVersion) Then
                 ToolStripStatusLabel2.Text = "You have the latest version!"
@@ -52,9 +52,7 @@ Public Class frmPubAssist
                 End If
                 'Handle user's decision
                 Select Case yesno
-                    ' vbYes and DialogResult.Yes both equal 6, so the Integer from MessageBox.Show
-                    ' matches here.
-                    Case vbYes
+                    Case DialogResult.Yes
                         ToolStripStatusLabel2.Text = "Downloading update!"
                         WebBrowser1.Navigate(GlobalVariables.PubAssistExecutable)
                         Cursor = Cursors.Default
@@ -767,11 +765,11 @@ ErrorHandler:
             If ToolStripProgressBar1.Value = 100 Then
 
 
-                Dim sr As HttpWebRequest = DirectCast(WebRequest.Create(GlobalVariables.ServerVersion), HttpWebRequest)
-                Dim resp As HttpWebResponse = DirectCast(sr.GetResponse, HttpWebResponse)
-                Dim sr2 As StreamReader = New StreamReader(resp.GetResponseStream)
-                Dim srs As String = sr2.ReadToEnd
-                sr2.Close()
+                Dim req As HttpWebRequest = DirectCast(WebRequest.Create(GlobalVariables.ServerVersion), HttpWebRequest)
+                Dim resp As HttpWebResponse = DirectCast(req.GetResponse, HttpWebResponse)
+                Dim reader As StreamReader = New StreamReader(resp.GetResponseStream)
+                Dim srs As String = reader.ReadToEnd
+                reader.Close()
                 Dim localVersion As String
                 Dim onlineVersion As String
                 onlineVersion = srs
@@ -802,7 +800,7 @@ ErrorHandler:
                     End If
                     'Handle user's decision
                     Select Case yesno
-                        Case vbYes
+                        Case DialogResult.Yes
                             ToolStripStatusLabel2.Text = "Downloading update!"
                             ' Reset for the same reason as the No branch, so the next check counts
                             ' up from zero.
