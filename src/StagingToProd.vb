@@ -15,9 +15,9 @@ Public Class StagingToProd
             AppendTextBox(txtProgress, vbCrLf & "Production files are archived to: " & vbCrLf & My.Settings.ZipArchiveLocation)
         End If
 
-        Dim okzip As New DirectoryInfo(OutputDir)
+        Dim outputDirInfo As New DirectoryInfo(OutputDir)
         ' Like the check in the second worker, this looks at files at every depth.
-        Dim has_files = okzip.EnumerateFiles("*", SearchOption.AllDirectories).Any()
+        Dim has_files = outputDirInfo.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
         If has_files Then
             AppendTextBox(txtProgress, vbCrLf & "Archiving existing Production files...")
@@ -32,9 +32,9 @@ Public Class StagingToProd
         End If
 
         'Copy the files and overwrite destination files if they already exist.
-        Dim udir As New DirectoryInfo(StagingDir)
+        Dim stagingDirInfo As New DirectoryInfo(StagingDir)
 
-        For Each fsi As FileSystemInfo In udir.GetFileSystemInfos
+        For Each fsi As FileSystemInfo In stagingDirInfo.GetFileSystemInfos
             Dim destPath As String = Path.Combine(OutputDir, fsi.Name)
 
             If TypeOf fsi Is FileInfo Then
@@ -49,7 +49,7 @@ Public Class StagingToProd
         AppendTextBox(txtProgress, vbCrLf & vbCrLf & "Finished!")
 
         Select Case Err.Number
-            Case 0, 20 : Resume Next '*** added
+            Case 0, 20 : Resume Next
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select
@@ -68,7 +68,7 @@ Public Class StagingToProd
     End Sub
 
     Private Sub StagingToProd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Me.Icon = My.Resources.PubAssist
         PictureBox1.Visible = True
@@ -96,8 +96,9 @@ Public Class StagingToProd
 
 ' Normal completion also reaches here with Err.Number 0. Any other error shows a message box and
 ' ends Load, so an error before the worker starts means it never runs.
-L0:     Select Case Err.Number
-            Case 0, 20 : Resume Next '*** added
+ErrorHandler:
+        Select Case Err.Number
+            Case 0, 20 : Resume Next
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select
@@ -121,8 +122,6 @@ L0:     Select Case Err.Number
     'Used to handle the drawing of the custom progress bar
     Private Sub StagingToProd_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         e.Graphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
-        Dim y As Integer = CInt((Me.ClientSize.Height / 2) - 150)
-        Dim x As Integer = CInt((Me.ClientSize.Width / 2) - 150)
     End Sub
     Public Sub DrawProgress(ByVal g As Graphics, ByVal rect As Rectangle, ByVal percentage As Single)
         ' percentage is on a 0–100 scale at 3.6 degrees per percent. For example, 25 gives a 90
@@ -182,16 +181,16 @@ L0:     Select Case Err.Number
                         Loop
                     End If
                 End If
-                GoTo L1
+                GoTo CloseForm
 
             Case "Close"
-                GoTo L0
+                GoTo CancelWorkerAndClose
 
             Case Else
-                GoTo L1
+                GoTo CloseForm
         End Select
 
-L0:
+CancelWorkerAndClose:
         If BackgroundWorker2.IsBusy = True Then
             If BackgroundWorker2.WorkerSupportsCancellation Then
                 ' Cancel the asynchronous operation.
@@ -201,7 +200,7 @@ L0:
 
         Me.Close()
 
-L1:
+CloseForm:
         Me.Close()
     End Sub
     Sub PlayBackgroundSoundResource()
@@ -224,20 +223,21 @@ L1:
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         PictureBox1.Visible = False
         btnCancel.Text = "Close"
         PlayBackgroundSoundResource()
 
-L0:     Select Case Err.Number
-            Case 0, 20 : Resume Next '*** added
+ErrorHandler:
+        Select Case Err.Number
+            Case 0, 20 : Resume Next
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select
     End Sub
     Private Sub BackgroundWorker2_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
         Dim StagingDir As String = lblStagingLocation.Text
         Dim OutputDir As String = lblProdLocation.Text
 
@@ -249,10 +249,10 @@ L0:     Select Case Err.Number
             AppendTextBox(txtProgress, vbCrLf & "Production files are archived to: " & vbCrLf & My.Settings.ZipArchiveLocation)
         End If
 
-        Dim okzip As New DirectoryInfo(OutputDir)
+        Dim outputDirInfo As New DirectoryInfo(OutputDir)
         ' Files at every depth count, so a production folder that holds only subfolders is
         ' archived and cleaned too.
-        Dim has_files = okzip.EnumerateFiles("*", SearchOption.AllDirectories).Any()
+        Dim has_files = outputDirInfo.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
         ' Cancel stops the work before the archive, before the clean-up and before the copy.
         If BackgroundWorker2.CancellationPending Then e.Cancel = True : Exit Sub
@@ -293,10 +293,11 @@ L0:     Select Case Err.Number
 
         AppendTextBox(txtProgress, vbCrLf & vbCrLf & "Finished!")
 
-L0:     Select Case Err.Number
+ErrorHandler:
+        Select Case Err.Number
             ' Codes 0 and 20 are resumed without a message. Every other code is shown in a
             ' message box.
-            Case 0, 20 : Resume Next '*** added
+            Case 0, 20 : Resume Next
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select
@@ -304,14 +305,15 @@ L0:     Select Case Err.Number
     End Sub
 
     Private Sub BackgroundWorker2_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker2.RunWorkerCompleted
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         PictureBox1.Visible = False
         btnCancel.Text = "Close"
         PlayBackgroundSoundResource()
 
-L0:     Select Case Err.Number
-            Case 0, 20 : Resume Next '*** added
+ErrorHandler:
+        Select Case Err.Number
+            Case 0, 20 : Resume Next
             Case Else
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select

@@ -9,7 +9,7 @@ Public Class TeamManagement
 
         ' Error codes 0 and 20 continue at the next statement; any other error shows its number
         ' and text, and the rest of the load is skipped.
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
 
         Me.Icon = My.Resources.PubAssist
 
@@ -51,7 +51,7 @@ Public Class TeamManagement
 
         Exit Sub
 
-L0:
+ErrorHandler:
         Select Case Err.Number
             Case 0, 20
                 Resume Next
@@ -151,7 +151,7 @@ L0:
 
     Private Sub RestoreToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestoreToolStripMenuItem.Click
         ' A file that cannot be read as teams puts the list back as it was; teams.xml is untouched.
-        On Error GoTo L0
+        On Error GoTo ErrorHandler
         Dim previousTeams As ListViewItem() = lvTeam.Items.Cast(Of ListViewItem).ToArray()
 
         With OpenFileDialog1
@@ -195,7 +195,7 @@ L0:
         End If
         Exit Sub
 
-L0:
+ErrorHandler:
         lvTeam.Items.Clear()
         lvTeam.Items.AddRange(previousTeams)
         MsgBox(Err.Number.ToString & ": " & Err.Description)
