@@ -198,7 +198,7 @@ Class ListViewItemComparer
         Implements System.Collections.IComparer.Compare
         ' Sizes sort as numbers and dates as dates; names sort as text. Each click sorts
         ' ascending; there is no toggle.
-        Dim a As String = (CType(x, ListViewItem)).SubItems(col).Text, b As String = (CType(y, ListViewItem)).SubItems(col).Text
+        Dim a As String = CType(x, ListViewItem).SubItems(col).Text, b As String = CType(y, ListViewItem).SubItems(col).Text
         If col = 1 Then Return CLng(a).CompareTo(CLng(b))
         If col = 2 Then Return CDate(a).CompareTo(CDate(b))
         Return [String].Compare(a, b)

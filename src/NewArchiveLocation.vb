@@ -1,10 +1,8 @@
-Imports Microsoft.VisualBasic.CompilerServices
-
 Public Class NewArchiveLocation
     Private Sub NewArchiveLocation_Load(ByVal sender As System.Object,
                                         ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Icon = My.Resources.Resources.PubAssist
+        Me.Icon = My.Resources.PubAssist
         Me.Text = "Change Archive Location?"
         Me.BackColor = Color.LightSteelBlue
 

@@ -37,12 +37,12 @@ Public Class TeamManagement
 
             For Each theTeam As XmlNode In TeamsNodes
                 Dim TeamName As String
-                Dim TeamLabel As String
+                Dim TeamEmail As String
                 ' A Team without a Name or Email child gets an empty cell, so that the next save
                 ' keeps it and the teams after it.
                 TeamName = theTeam.SelectSingleNode("Name")?.InnerText
-                TeamLabel = theTeam.SelectSingleNode("Email")?.InnerText
-                lvTeam.Items.Add(New ListViewItem(New String() {(TeamName), (TeamLabel)}))
+                TeamEmail = theTeam.SelectSingleNode("Email")?.InnerText
+                lvTeam.Items.Add(New ListViewItem(New String() {TeamName, TeamEmail}))
             Next
         Else
         End If
@@ -69,10 +69,10 @@ ErrorHandler:
         If txtTeamName.Text = "Enter team name" Or txtTeamEmail.Text = "Enter team email address" Then
             MsgBox("You must enter a team name and team email address.")
         Else
-            Dim newItems As ListViewItem = New ListViewItem(txtTeamName.Text, 0)
-            newItems.Checked = True
-            newItems.SubItems.Add(txtTeamEmail.Text)
-            lvTeam.Items.AddRange(New System.Windows.Forms.ListViewItem() {newItems})
+            Dim newItem As ListViewItem = New ListViewItem(txtTeamName.Text, 0)
+            newItem.Checked = True
+            newItem.SubItems.Add(txtTeamEmail.Text)
+            lvTeam.Items.AddRange(New System.Windows.Forms.ListViewItem() {newItem})
             ' The file is rebuilt from the list view after each change, so the list view is the
             ' only source for what gets stored.
             SaveTeamsToXML(Application.UserAppDataPath & "\teams.xml")
@@ -98,10 +98,10 @@ ErrorHandler:
             xmlnew.WriteStartElement("Teams")
 
             ' loop through listview
-            For k As Integer = 0 To (lvTeam.Items.Count) - 1
+            For k As Integer = 0 To lvTeam.Items.Count - 1
                 xmlnew.WriteStartElement("Team")
-                xmlnew.WriteElementString("Name", lvTeam.Items(k).SubItems(0).Text.ToString)
-                xmlnew.WriteElementString("Email", lvTeam.Items(k).SubItems(1).Text.ToString)
+                xmlnew.WriteElementString("Name", lvTeam.Items(k).SubItems(0).Text)
+                xmlnew.WriteElementString("Email", lvTeam.Items(k).SubItems(1).Text)
                 xmlnew.WriteEndElement()
             Next
 
@@ -181,10 +181,10 @@ ErrorHandler:
 
                 For Each theTeam As XmlNode In TeamsNodes
                     Dim TeamName As String
-                    Dim TeamLabel As String
+                    Dim TeamEmail As String
                     TeamName = theTeam.SelectSingleNode("Name").InnerText
-                    TeamLabel = theTeam.SelectSingleNode("Email").InnerText
-                    lvTeam.Items.Add(New ListViewItem(New String() {(TeamName), (TeamLabel)}))
+                    TeamEmail = theTeam.SelectSingleNode("Email").InnerText
+                    lvTeam.Items.Add(New ListViewItem(New String() {TeamName, TeamEmail}))
                 Next
                 ' Once read, the chosen file replaces the stored list, so the saved file matches
                 ' what the list view shows after the restore.

@@ -107,7 +107,6 @@ Public Class TeamSelection
 
         Dim ol As New Outlook.Application()
         Dim myItem As Outlook._MailItem = ol.CreateItem(Outlook.OlItemType.olMailItem)
-        Dim msgBody As String
 
         Dim uName As String = My.Settings.StagingUserName
         Dim uPassword As String = My.Settings.StagingPassword
@@ -161,15 +160,11 @@ Public Class TeamSelection
 
         stBuilder.Append("<tr><td></td></tr></table>")
 
-        ' msgBody starts as Nothing, which VB treats as an empty string here, so the result is
-        ' just the builder text.
-        msgBody += stBuilder.ToString
-
         myItem.Subject = frmPubAssist.ProfileName + " Published"
         ' This is empty when no team is selected or after a delete.
         myItem.To = frmPubAssist.TeamEmail
         myItem.CC = ""
-        myItem.HTMLBody = msgBody
+        myItem.HTMLBody = stBuilder.ToString
         myItem.Importance = Outlook.OlImportance.olImportanceNormal
         ' Passing False shows the message without blocking, and it is never sent from here, so the
         ' user reviews and sends it in Outlook.
@@ -183,18 +178,18 @@ Public Class TeamSelection
     ''' </summary>
     Sub SaveTeamsToXML(ByVal loc)
 
-        Dim xmlOL As New XmlWriterSettings()
-        xmlOL.Indent = True
+        Dim writerSettings As New XmlWriterSettings()
+        writerSettings.Indent = True
 
-        Using writer As XmlWriter = XmlWriter.Create(loc.ToString, xmlOL)
+        Using writer As XmlWriter = XmlWriter.Create(loc.ToString, writerSettings)
             writer.WriteStartDocument()
             writer.WriteStartElement("Teams")
 
             For i As Integer = 0 To lvTeam.Items.Count - 1
                 writer.WriteStartElement("Team")
 
-                writer.WriteElementString("Name", lvTeam.Items(i).SubItems(0).Text.ToString)
-                writer.WriteElementString("Email", lvTeam.Items(i).SubItems(1).Text.ToString)
+                writer.WriteElementString("Name", lvTeam.Items(i).SubItems(0).Text)
+                writer.WriteElementString("Email", lvTeam.Items(i).SubItems(1).Text)
 
                 writer.WriteEndElement()
             Next

@@ -111,10 +111,10 @@ Public Class frmPubAssist
             ' RestoreToolStripMenuItem_Click read exactly these names under Profiles/Profile.
             For i As Integer = 0 To lstProfiles1.Items.Count - 1
                 writer.WriteStartElement("Profile")
-                writer.WriteElementString("Name", lstProfiles1.Items(i).SubItems(0).Text.ToString())
-                writer.WriteElementString("Source", lstProfiles1.Items(i).SubItems(1).Text.ToString())
-                writer.WriteElementString("Staging", lstProfiles1.Items(i).SubItems(2).Text.ToString())
-                writer.WriteElementString("Production", lstProfiles1.Items(i).SubItems(3).Text.ToString())
+                writer.WriteElementString("Name", lstProfiles1.Items(i).SubItems(0).Text)
+                writer.WriteElementString("Source", lstProfiles1.Items(i).SubItems(1).Text)
+                writer.WriteElementString("Staging", lstProfiles1.Items(i).SubItems(2).Text)
+                writer.WriteElementString("Production", lstProfiles1.Items(i).SubItems(3).Text)
                 writer.WriteEndElement()
             Next
             writer.WriteEndElement()
@@ -280,9 +280,6 @@ Public Class frmPubAssist
 
     Private Sub btnProfileUpdate1_Click(sender As Object, e As EventArgs) Handles btnProfileUpdate1.Click
 
-
-        Dim itm As New ListViewItem
-
         If lstProfiles1.SelectedItems.Count = 0 Then
             MsgBox("You must select a profile from the Profiles list.", MsgBoxStyle.Exclamation, "Publishing Assistant")
             Exit Sub
@@ -327,7 +324,6 @@ Public Class frmPubAssist
                     Exit Sub
                 End If
             End If
-            Dim SelectedLocation As Object = selectedPath
             If txtProfileName2.Text = "" Then
                 MsgBox("You must select a profile from the Profiles list." & vbCrLf & vbCrLf & "If no profile is available in the list, create one by clicking Add Profile.", MsgBoxStyle.Exclamation, "Publishing Assistant")
                 Exit Sub

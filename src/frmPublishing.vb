@@ -71,9 +71,9 @@ err_Load:
             System.IO.Directory.CreateDirectory(My.Settings.ZipArchiveLocation)
         End If
 
-        Dim DirectoryInfo As DirectoryInfo = New DirectoryInfo(selectedPath)
+        Dim outputDirInfo As DirectoryInfo = New DirectoryInfo(selectedPath)
         ' Files at every depth count, so a folder that holds only subfolders is archived too.
-        Dim sourceOutputHasFiles = DirectoryInfo.EnumerateFiles("*", SearchOption.AllDirectories).Any()
+        Dim sourceOutputHasFiles = outputDirInfo.EnumerateFiles("*", SearchOption.AllDirectories).Any()
 
         If sourceOutputHasFiles Then
             SetLabelText_ThreadSafe(lblArchivingExistingContent, "1. Archiving existing published content...")
@@ -169,8 +169,7 @@ err_BackgroundWorker1_DoWork:
             Case 91
                 MsgBox(Err.Number.ToString & ": " & Err.Description)
             Case Else
-                Dim ErrMsg2 = Err.Number.ToString & ": " & Err.Description
-                MsgBox(ErrMsg2)
+                MsgBox(Err.Number.ToString & ": " & Err.Description)
         End Select
     End Sub
 
@@ -378,16 +377,11 @@ err_BackgroundWorker1_DoWork:
         oMsg.Body = sBody
         oMsg.To = sTo
         oMsg.CC = sCC
-        ' Just put this here if required
-        Dim sFile As String = sFilename
-        Dim sDisplay As String = sDisplayname
-
         ' FileName should contain the path of attachment.
         If sFilename <> "" Then
             ' The attachment position is the body length, so it goes at the end. For example, a
             ' 120-character body gives position 120.
-            Dim iPosition As Integer = Int(sBody.Length)
-            oMsg.Attachments.Add(sFile, Type.Missing, iPosition, sDisplay)
+            oMsg.Attachments.Add(sFilename, Type.Missing, sBody.Length, sDisplayname)
 
         End If
 
@@ -401,8 +395,6 @@ err_BackgroundWorker1_DoWork:
     ''' the user to fill in.
     ''' </summary>
     Private Sub CreateMailItem()
-        Dim eBod As String
-
         ' Create the Outlook application.
         Dim oApp As Microsoft.Office.Interop.Outlook.Application = New Microsoft.Office.Interop.Outlook.Application()
         ' Create a new MailItem.
@@ -422,13 +414,10 @@ err_BackgroundWorker1_DoWork:
         strbody.Append("</a></p></td></tr>")
         strbody.Append("<tr><td></td></tr></table>")
 
-        ' eBod starts as Nothing, which VB concatenates as an empty string.
-        eBod = eBod & strbody.ToString
-
         oMsg.Subject = frmPubAssist.ProfileName & " Published"
         oMsg.To = ""
         oMsg.CC = ""
-        oMsg.HTMLBody = eBod
+        oMsg.HTMLBody = strbody.ToString
         oMsg.Importance = Microsoft.Office.Interop.Outlook.OlImportance.olImportanceNormal
 
         ' False shows the message non-modally, so this returns without waiting for the user.
